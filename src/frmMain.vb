@@ -1,0 +1,43 @@
+Imports GarviLin.Entity.Entity
+Imports GarviLin.Machine
+Namespace GarviLin.Catalogue
+    ''' <summary>The main window: a menu with one item per screen. A click sets gFunctionID to the item's function number and shows the screen.</summary>
+    Public Class frmMain
+        Inherits Form
+
+        Public Shared Sub Main()
+            Application.EnableVisualStyles()
+            SignIn()
+            Application.Run(New frmMain)
+        End Sub
+
+        ''' <summary>
+        ''' Sign-in stand-in: no password dialog; the user named ADMIN in htUsers becomes gobjUser.
+        ''' Then the unit that uses the program is read from htThamSoHeThong.
+        ''' </summary>
+        Public Shared Sub SignIn()
+            Dim user As DataRow = UDB.SelectTable("SELECT UserID, UserName FROM htUsers WHERE UserName = @p0", "ADMIN").Rows(0)
+            gobjUser = New Users With {.UserID = CInt(user("UserID")), .UserName = CStr(user("UserName"))}
+            Dim unit As DataTable = UDB.SelectTable("SELECT Gia_tri FROM htThamSoHeThong WHERE ID_tham_so = @p0", "Don_vi_su_dung")
+            gDon_vi_su_dung = If(unit.Rows.Count > 0, unit.Rows(0)("Gia_tri").ToString(), "")
+        End Sub
+
+        Public Sub New()
+            Dim menu As New MenuStrip
+            Dim danhMuc As New ToolStripMenuItem("Danh mục")
+            AddItem(danhMuc, "Danh mục dân tộc", 1, Function() New frmDMDanToc)
+            menu.Items.Add(danhMuc)
+            Controls.Add(menu)
+            MainMenuStrip = menu
+            Text = "Danh mục"
+            ClientSize = New Size(640, 400)
+        End Sub
+
+        Private Sub AddItem(ByVal parent As ToolStripMenuItem, ByVal text As String, ByVal functionID As Integer, ByVal create As Func(Of Form))
+            parent.DropDownItems.Add(text, Nothing, Sub()
+                                                         gFunctionID = functionID
+                                                         create().Show(Me)
+                                                     End Sub)
+        End Sub
+    End Class
+End Namespace

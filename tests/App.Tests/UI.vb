@@ -1,0 +1,122 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports Npgsql
+
+''' <summary>
+''' What every test shares: a database made fresh from db/schema.sql, the one thread the forms
+''' live on, the main window's menu, and the program's message boxes, which are answered and
+''' recorded.
+''' </summary>
+Public MustInherit Class UITest
+    Implements IDisposable
+
+    Private Shared ReadOnly work As New BlockingCollection(Of Action)
+    Private Shared uiThread As Thread
+    ''' <summary>The texts of the message boxes shown, in order.</summary>
+    Protected ReadOnly Messages As New List(Of String)
+    ''' <summary>The button a message box that asks a question is answered with.</summary>
+    Protected Answer As DialogResult = DialogResult.Yes
+    Private Shared created As Boolean
+    Private watcher As System.Windows.Forms.Timer
+
+    Protected Sub New()
+        If Not created Then
+            Dim builder As New NpgsqlConnectionStringBuilder(Configuration.ConfigurationManager.ConnectionStrings("Catalogue").ConnectionString)
+            Dim database As String = builder.Database
+            builder.Database = "postgres"
+            Using cn As New NpgsqlConnection(builder.ConnectionString)
+                cn.Open()
+                Using cmd As New NpgsqlCommand("DROP DATABASE IF EXISTS " & database & " WITH (FORCE); CREATE DATABASE " & database, cn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+            created = True
+        End If
+        UDB.Execute("DROP SCHEMA public CASCADE; CREATE SCHEMA public")
+        Dim schema As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../db/schema.sql"))
+        UDB.Execute(schema)
+        OnUI(Sub()
+                 frmMain.SignIn()
+                 watcher = New System.Windows.Forms.Timer With {.Interval = 20}
+                 AddHandler watcher.Tick, AddressOf AnswerMessages
+                 watcher.Start()
+             End Sub)
+    End Sub
+
+    ''' <summary>Runs the test's body on the forms' thread.</summary>
+    Protected Sub OnUI(ByVal body As Action)
+        SyncLock work
+            If uiThread Is Nothing Then
+                uiThread = New Thread(Sub()
+                                          For Each a As Action In work.GetConsumingEnumerable()
+                                              a()
+                                          Next
+                                      End Sub) With {.IsBackground = True}
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.Start()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim
+            work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Private Sub AnswerMessages(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As frmThongbao In Application.OpenForms.OfType(Of frmThongbao)().ToList()
+            If box.Visible AndAlso box.DialogResult = DialogResult.None Then
+                Messages.Add(box.lblMessage.Text)
+                Dim buttons = box.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)()
+                box.DialogResult = If(buttons.Any(Function(b) b.DialogResult = Answer), Answer, buttons.First().DialogResult)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Opens a screen as the main window does, by its menu item, and returns it.</summary>
+    Protected Function Open(Of T As Form)(ByVal menuText As String) As T
+        Dim main As New frmMain
+        main.Show()
+        Dim item As ToolStripItem = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)()).Single(Function(i) i.Text = menuText)
+        item.PerformClick()
+        Application.DoEvents()
+        Return main.OwnedForms.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>The values of a grid column, in grid order.</summary>
+    Protected Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(name).Value)).ToList()
+    End Function
+
+    ''' <summary>Makes a row the grid's current one, as a click on it does.</summary>
+    Protected Shared Sub SelectRow(ByVal grid As DataGridView, ByVal column As String, ByVal value As String)
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(column).Value) = value)
+        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        Application.DoEvents()
+    End Sub
+
+    Protected Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Dim dt As DataTable = UDB.SelectTable(sql, values)
+        Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0)(0))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OnUI(Sub()
+                 watcher.Dispose()
+                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                     f.Close()
+                 Next
+             End Sub)
+    End Sub
+End Class
