@@ -54,5 +54,36 @@ Namespace GarviLin.Catalogue
             cbo.DisplayMember = dt.Columns(1).ColumnName
             cbo.DataSource = source
         End Sub
+
+        ''' <summary>The Delete key clears the form's focused combo.</summary>
+        Public Sub HandleCombo_Delkey(ByVal frm As Form)
+            Dim focused As Control = frm.ActiveControl
+            While TypeOf focused Is ContainerControl
+                focused = CType(focused, ContainerControl).ActiveControl
+            End While
+            If TypeOf focused Is ComboBox Then CType(focused, ComboBox).SelectedIndex = -1
+        End Sub
+
+        ''' <summary>True (the key is refused) for anything but a digit, a control key or a character of allowed.</summary>
+        Public Function HandleNumberKey(ByVal key As Char, ByVal allowed As String) As Boolean
+            Return Not (Char.IsDigit(key) OrElse Char.IsControl(key) OrElse allowed.Contains(key))
+        End Function
+
+        ''' <summary>School years "yyyy-yyyy" around this one (which starts in September); this one is chosen.</summary>
+        Public Sub FillComboNamhoc(ByVal cbo As ComboBox)
+            Dim year As Integer = If(Today.Month >= 9, Today.Year, Today.Year - 1)
+            cbo.Items.Clear()
+            For y As Integer = year - 10 To year + 1
+                cbo.Items.Add(y & "-" & (y + 1))
+            Next
+            cbo.SelectedItem = year & "-" & (year + 1)
+        End Sub
+
+        ''' <summary>The semesters "1" to "3"; the one of today is chosen.</summary>
+        Public Sub FillComboHocky(ByVal cbo As ComboBox)
+            cbo.Items.Clear()
+            cbo.Items.AddRange({"1", "2", "3"})
+            cbo.SelectedItem = If(Today.Month >= 9 OrElse Today.Month = 1, "1", "2")
+        End Sub
     End Module
 End Namespace

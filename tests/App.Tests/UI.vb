@@ -4,6 +4,8 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Npgsql
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What every test shares: a database made fresh from db/schema.sql, the one thread the forms
 ''' live on, the main window's menu, and the program's message boxes, which are answered and
