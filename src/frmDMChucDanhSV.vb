@@ -99,6 +99,7 @@ Public Class frmDMChucDanhSV
         If arow Is Nothing = False Then
             ValueID = CInt(arow.Cells(FieldID).Value)
             ValueMa = CStr(arow.Cells(FieldMa).Value)
+            ValueTen = CStr(arow.Cells(FieldTen).Value)
             SetValueFromUI()
             Return True
         Else
@@ -177,7 +178,7 @@ Public Class frmDMChucDanhSV
             If add Then
                 GetValueFromUI()
                 If Not CheckExist(ValueMa) Then
-                    cls.CatalogueInsert(TableName, FieldMa, ValueMa)
+                    cls.CatalogueInsert(TableName, FieldMa, ValueMa, FieldTen, Val(ValueTen))
                     ReloadDataGridView()
                     ' The add flag is cleared only after a successful insert. On a duplicate, the
                     ' form stays in add mode so the title can be corrected.
@@ -190,13 +191,13 @@ Public Class frmDMChucDanhSV
                 If ValueMa <> txtMa.Text Then
                     If Not CheckExist(txtMa.Text) Then
                         GetValueFromUI()
-                        cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, "", "")
+                        cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, FieldTen, Val(ValueTen))
                         ReloadDataGridView()
                         edit = False
                     End If
                 Else
                     GetValueFromUI()
-                    cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, "", "")
+                    cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, FieldTen, Val(ValueTen))
                     ReloadDataGridView()
                     edit = False
                 End If

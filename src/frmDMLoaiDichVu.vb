@@ -332,7 +332,7 @@ Public Class frmDMLoaiDichVu
                 If ValueMa <> txtMa.Text Then
                     If Not CheckExist(txtMa.Text) Then
                         GetValueFromUI()
-                        cls.CatalogueUpdate(TableName, FieldMa, ValueMa, FieldTen, ValueTen, FieldThoiHan, CStr(ValueThoiHan), FieldMucPhi, CStr(ValueMucPhi), FieldGhiChu, ValueGhiChu)
+                        cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, FieldTen, ValueTen, FieldThoiHan, CStr(ValueThoiHan), FieldMucPhi, CStr(ValueMucPhi), FieldGhiChu, ValueGhiChu)
                         ReloadDataGridView()
                         edit = False
                     End If

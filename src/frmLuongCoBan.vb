@@ -98,10 +98,10 @@ Public Class frmLuongCoBan
 
     End Sub
     Private Sub SetValueFromUI()
-        ' Converts through the current culture. The date pickers get the cached dates as text.
+        ' Converts through the current culture. A date not read yet shows as today.
         txtLuongCoBan.Text = ValueLuongCoBan
-        dtpTu_ngay.Text = ValueTuNgay
-        dtpDen_ngay.Text = ValueDenNgay
+        dtpTu_ngay.Value = If(ValueTuNgay = Nothing, Today, ValueTuNgay)
+        dtpDen_ngay.Value = If(ValueDenNgay = Nothing, Today, ValueDenNgay)
         chkHieuLuc.Checked = ValueHieuLuc
     End Sub
 
@@ -319,17 +319,17 @@ Public Class frmLuongCoBan
                     Exit Sub
                 End If
 
-                ' The insert sends the amount, start date and active flag.
-                cls.CatalogueInsert(TableName, FieldLuongCoBan, ValueLuongCoBan, FieldTuNgay, tuNgay, FieldHieuLuc, ValueHieuLuc)
+                ' The insert sends the amount, start and end dates and active flag.
+                cls.CatalogueInsert(TableName, FieldLuongCoBan, ValueLuongCoBan, FieldTuNgay, tuNgay, FieldDenNgay, denNgay, FieldHieuLuc, ValueHieuLuc)
 
                 ReloadDataGridView()
                 add = False
             ElseIf edit Then
-                If ValueLuongCoBan <> txtLuongCoBan.Text Then
+                If CLng(DataGridViewDM.CurrentRow.Cells(FieldLuongCoBan).Value) <> ValueLuongCoBan Then
                     If CheckExist(txtLuongCoBan.Text) Then
                         Exit Sub
                     End If
-                    cls.CatalogueUpdate(TableName, FieldLuongCoBan, ValueLuongCoBan, FieldTuNgay, tuNgay, FieldDenNgay, denNgay, FieldHieuLuc, ValueHieuLuc)
+                    cls.CatalogueUpdate(TableName, FieldLuongCoBan, DataGridViewDM.CurrentRow.Cells(FieldLuongCoBan).Value, FieldLuongCoBan, ValueLuongCoBan, FieldTuNgay, tuNgay, FieldDenNgay, denNgay, FieldHieuLuc, ValueHieuLuc)
                     ReloadDataGridView()
                     edit = False
                 Else

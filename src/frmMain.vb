@@ -26,6 +26,15 @@ Namespace GarviLin.Catalogue
             Dim menu As New MenuStrip
             Dim danhMuc As New ToolStripMenuItem("Danh mục")
             AddItem(danhMuc, "Danh mục dân tộc", 1, Function() New frmDMDanToc)
+            AddItem(danhMuc, "Danh mục chức danh sinh viên", 2, Function() New frmDMChucDanhSV)
+            AddItem(danhMuc, "Danh mục cơ sở đào tạo", 3, Function() New frmDMCoSoDaoTao)
+            AddItem(danhMuc, "Danh mục tầng", 4, Function() New frmDMTang)
+            AddItem(danhMuc, "Danh mục nơi thực tập", 5, Function() New frmDMNoiThucTap)
+            AddItem(danhMuc, "Danh mục khoa", 6, Function() New frmDMKhoa)
+            AddItem(danhMuc, "Danh mục loại dịch vụ", 7, Function() New frmDMLoaiDichVu)
+            AddItem(danhMuc, "Danh mục loại phụ cấp", 8, Function() New frmDMLoaiPhuCap)
+            AddItem(danhMuc, "Danh mục loại quyết định", 9, Function() New frmDMLoaiQuyetDinh)
+            AddItem(danhMuc, "Danh mục lương cơ bản", 10, Function() New frmLuongCoBan)
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

@@ -1,5 +1,6 @@
 Imports System.Collections.Concurrent
 Imports System.IO
+Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Npgsql
@@ -88,13 +89,46 @@ Public MustInherit Class UITest
 
     ''' <summary>Opens a screen as the main window does, by its menu item, and returns it.</summary>
     Protected Function Open(Of T As Form)(ByVal menuText As String) As T
+        Return CType(Open(menuText), T)
+    End Function
+
+    Protected Function Open(ByVal menuText As String) As Form
         Dim main As New frmMain
         main.Show()
         Dim item As ToolStripItem = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)()).Single(Function(i) i.Text = menuText)
         item.PerformClick()
         Application.DoEvents()
-        Return main.OwnedForms.OfType(Of T)().Single()
+        Return main.OwnedForms.Single()
     End Function
+
+    ''' <summary>A control, button or column of a form, by its name.</summary>
+    Protected Shared Function Item(ByVal frm As Form, ByVal name As String) As Object
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p As PropertyInfo = frm.GetType().GetProperty(name, flags)
+        Return If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, flags).GetValue(frm))
+    End Function
+
+    Protected Shared Sub Click(ByVal frm As Form, ByVal button As String)
+        CType(Item(frm, button), ToolStripItem).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Fills controls by name: a text box's text, a check box's or radio button's state, a combo's value, a date.</summary>
+    Protected Shared Sub Fill(ByVal frm As Form, ByVal ParamArray pairs() As Object)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            Dim c As Object = Item(frm, CStr(pairs(i)))
+            If TypeOf c Is CheckBox OrElse TypeOf c Is RadioButton Then
+                c.Checked = pairs(i + 1)
+            ElseIf TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DataSource IsNot Nothing Then
+                c.SelectedValue = pairs(i + 1)
+            ElseIf TypeOf c Is DateTimePicker Then
+                c.Value = pairs(i + 1)
+            Else
+                c.Text = pairs(i + 1)
+            End If
+            Application.DoEvents()
+        Next
+    End Sub
 
     ''' <summary>The values of a grid column, in grid order.</summary>
     Protected Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)

@@ -1,0 +1,215 @@
+''' <summary>
+''' The standard jobs of the catalogue screens, opened from the main window: list, add, add with
+''' a code that exists, a required field left empty or too long, edit, delete (and delete of a
+''' row in use), cancel and close. Each screen is described by what these jobs need.
+''' </summary>
+Public Class CatalogueTests
+    Inherits UITest
+
+    Public Class Screen
+        Public Table, CodeColumn, CodeBox As String
+        Public Grid As String = "DataGridViewDM"
+        ''' <summary>SQL that inserts a row whose code is Existing.</summary>
+        Public Seed As String
+        Public Existing As String = "E1"
+        ''' <summary>Control/value pairs of a new row whose code is NewCode, and what the row then holds.</summary>
+        Public NewRow As Object()
+        Public NewCode As String = "N1"
+        Public Added As String = "true"
+        ''' <summary>Control/value pairs an edit changes, and what the row then holds; then a new code.</summary>
+        Public Edit As Object()
+        Public Edited As String
+        Public ChangedCode As String = "E2"
+        Public TooLong As String
+        ''' <summary>SQL that puts the Existing row in use, where the screen refuses such a delete.</summary>
+        Public InUse As String
+    End Class
+
+    Public Shared ReadOnly Screens As New Dictionary(Of String, Screen) From {
+        {"Danh mục dân tộc", New Screen With {.Table = "svDanToc", .CodeColumn = "Ma_dan_toc", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svDanToc (Ma_dan_toc, Dan_toc) VALUES ('E1', 'Kinh')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Mường"}, .Added = "Dan_toc = 'Mường'",
+            .Edit = {"txtTen", "Người Kinh"}, .Edited = "Dan_toc = 'Người Kinh'", .TooLong = "ABCDEF"}},
+        {"Danh mục chức danh sinh viên", New Screen With {.Table = "svChucdanh", .CodeColumn = "Chuc_danh", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svChucdanh (Chuc_danh) VALUES ('E1')",
+            .NewRow = {"txtMa", "N1", "txtTen", "2"}, .Added = "Diem_thuong = 2",
+            .Edit = {"txtTen", "5"}, .Edited = "Diem_thuong = 5", .TooLong = New String("x"c, 51)}},
+        {"Danh mục cơ sở đào tạo", New Screen With {.Table = "tkbCoSoDaoTao", .CodeColumn = "Ma_co_so", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO tkbCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES ('E1', 'Cơ sở 1')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Cơ sở 2"}, .Added = "Ten_co_so = 'Cơ sở 2'",
+            .Edit = {"txtTen", "Cơ sở A"}, .Edited = "Ten_co_so = 'Cơ sở A'", .TooLong = "ABCDEF"}},
+        {"Danh mục tầng", New Screen With {.Table = "tkbTang", .CodeColumn = "Ma_tang", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO tkbTang (Ma_tang, Ten_tang) VALUES ('E1', 'Tầng 1')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Tầng 2"}, .Added = "Ten_tang = 'Tầng 2'",
+            .Edit = {"txtTen", "Tầng trệt"}, .Edited = "Ten_tang = 'Tầng trệt'", .TooLong = "ABCDEF"}},
+        {"Danh mục nơi thực tập", New Screen With {.Table = "svNoiThucTap", .CodeColumn = "Ma_noi_thuc_tap", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svNoiThucTap (Ma_noi_thuc_tap, Noi_thuc_tap) VALUES ('E1', 'Nhà máy A')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Công ty B", "txtTenEn", "5 Hàng Bài"}, .Added = "Dia_chi_thuc_tap = '5 Hàng Bài'",
+            .Edit = {"txtTenEn", "12 Lê Lợi"}, .Edited = "Dia_chi_thuc_tap = '12 Lê Lợi'", .TooLong = "ABCDEF"}},
+        {"Danh mục khoa", New Screen With {.Table = "svKhoa", .CodeColumn = "Ma_khoa", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('E1', 'Khoa Toán')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Khoa Lý", "txtTenEn", "Physics"}, .Added = "Ten_khoa_en = 'Physics'",
+            .Edit = {"txtTenEn", "Mathematics"}, .Edited = "Ten_khoa_en = 'Mathematics'", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svLop (ID_khoa) SELECT ID_khoa FROM svKhoa"}},
+        {"Danh mục loại dịch vụ", New Screen With {.Table = "svLoaiDichVu", .CodeColumn = "Ma_loai_dich_vu", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svLoaiDichVu (Ma_loai_dich_vu, Ten_loai_dich_vu, Thoi_han_xu_ly, Muc_phi_dich_vu) VALUES ('E1', 'Cấp bảng điểm', 3, 20000)",
+            .NewRow = {"txtMa", "N1", "txtTen", "Xác nhận", "txtThoi_han", "2", "txtMuc_phi", "10000"}, .Added = "Thoi_han_xu_ly = 2 AND Muc_phi_dich_vu = 10000",
+            .Edit = {"txtMuc_phi", "15000"}, .Edited = "Muc_phi_dich_vu = 15000", .TooLong = New String("x"c, 51),
+            .InUse = "INSERT INTO svDangKyDichVuOnline (ID_loai_dich_vu) SELECT ID_loai_dich_vu FROM svLoaiDichVu"}},
+        {"Danh mục loại phụ cấp", New Screen With {.Table = "hrLoaiPhuCap", .CodeColumn = "Ma_phu_cap", .CodeBox = "txtLuongCoBan",
+            .Seed = "INSERT INTO hrLoaiPhuCap (Ma_phu_cap, Ten_phu_cap, He_so_phu_cap) VALUES ('E1', 'Phụ cấp chức vụ', 0.5)",
+            .NewRow = {"txtLuongCoBan", "N1", "txtTuNgay", "Phụ cấp ưu đãi", "txtDenNgay", "0.3", "chkUu_dai", True}, .Added = "He_so_phu_cap = 0.3 AND Uu_dai AND NOT Chuc_vu",
+            .Edit = {"txtDenNgay", "0.7", "chkTrach_nhiem", True}, .Edited = "He_so_phu_cap = 0.7 AND Trach_nhiem",
+            .InUse = "INSERT INTO hrPhuCap (ID_loai_phu_cap) SELECT ID_loai_phu_cap FROM hrLoaiPhuCap"}},
+        {"Danh mục loại quyết định", New Screen With {.Table = "svLoaiQuyetDinh", .CodeColumn = "Ma_QD", .CodeBox = "txtMa_QD",
+            .Seed = "INSERT INTO svLoaiQuyetDinh (Ma_QD, Ten_loai_QD, Thoi_hoc) VALUES ('E1', 'Thôi học', true)",
+            .NewRow = {"txtMa_QD", "N1", "txtTen_QD", "Chuyển lớp", "radChuyen_lop", True}, .Added = "Chuyen_lop AND NOT Thoi_hoc",
+            .Edit = {"radNgung_hoc", True}, .Edited = "Ngung_hoc AND NOT Thoi_hoc", .TooLong = "ABCDEF"}},
+        {"Danh mục lương cơ bản", New Screen With {.Table = "hrLuongCoBan", .CodeColumn = "Luong_co_ban", .CodeBox = "txtLuongCoBan",
+            .Seed = "INSERT INTO hrLuongCoBan VALUES (1000000, '2025-01-01', NULL, true)", .Existing = "1000000",
+            .NewRow = {"txtLuongCoBan", "1500000", "dtpTu_ngay", #1/1/2026#, "dtpDen_ngay", #12/31/2026#, "chkHieuLuc", True}, .NewCode = "1500000",
+            .Added = "Tu_ngay = '2026-01-01' AND Den_ngay = '2026-12-31' AND Active",
+            .Edit = {"chkHieuLuc", False}, .Edited = "NOT Active", .ChangedCode = "1200000"}}
+    }
+
+    Public Shared Function Names() As IEnumerable(Of Object())
+        Return Screens.Keys.Select(Function(k) New Object() {k})
+    End Function
+
+    Public Shared Function NamesWithInUse() As IEnumerable(Of Object())
+        Return Screens.Where(Function(s) s.Value.InUse IsNot Nothing).Select(Function(s) New Object() {s.Key})
+    End Function
+
+    Public Shared Function NamesWithTooLong() As IEnumerable(Of Object())
+        Return Screens.Where(Function(s) s.Value.TooLong IsNot Nothing).Select(Function(s) New Object() {s.Key})
+    End Function
+
+    Private Shared Function Count(ByVal s As Screen, ByVal code As String, Optional ByVal condition As String = "true") As Long
+        Return CLng(Scalar("SELECT count(*) FROM " & s.Table & " WHERE CAST(" & s.CodeColumn & " AS text) = @p0 AND " & condition, code))
+    End Function
+
+    Private Function Add(ByVal menu As String, ByVal code As String) As Form
+        Dim s As Screen = Screens(menu)
+        Dim frm As Form = Open(menu)
+        Click(frm, "cmdAdd")
+        Fill(frm, s.NewRow)
+        Fill(frm, s.CodeBox, code)
+        Click(frm, "cmdSave")
+        Return frm
+    End Function
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub List_shows_the_tables_rows(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Seed)
+        OnUI(Sub() Assert.Equal({s.Existing}, Column(Item(Open(menu), s.Grid), s.CodeColumn)))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Add_saves_the_row_and_shows_it(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        OnUI(Sub()
+                 Dim frm As Form = Add(menu, s.NewCode)
+                 Assert.Equal({s.NewCode}, Column(Item(frm, s.Grid), s.CodeColumn))
+                 Assert.True(CType(Item(frm, "cmdAdd"), ToolStripItem).Visible)
+             End Sub)
+        Assert.Equal(1L, Count(s, s.NewCode, s.Added))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Add_with_a_code_that_exists_is_refused_and_stays_in_entry_mode(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Seed)
+        OnUI(Sub()
+                 Dim frm As Form = Add(menu, s.Existing)
+                 Assert.Contains(Messages, Function(m) m.Contains("đã tồn tại"))
+                 Assert.True(CType(Item(frm, "cmdSave"), ToolStripItem).Visible)
+             End Sub)
+        Assert.Equal(1L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Save_with_an_empty_code_marks_it_and_saves_nothing(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        OnUI(Sub()
+                 Dim frm As Form = Add(menu, "")
+                 Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, s.CodeBox)))
+             End Sub)
+        Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+
+    <Theory, MemberData(NameOf(NamesWithTooLong))>
+    Public Sub Save_with_a_code_too_long_marks_it_and_saves_nothing(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        OnUI(Sub()
+                 Dim frm As Form = Add(menu, s.TooLong)
+                 Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, s.CodeBox)))
+             End Sub)
+        Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Edit_saves_the_selected_row_then_a_new_code(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Seed)
+        OnUI(Sub()
+                 Dim frm As Form = Open(menu)
+                 SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
+                 Click(frm, "cmdEdit")
+                 Fill(frm, s.Edit)
+                 Click(frm, "cmdSave")
+                 Assert.Equal(1L, Count(s, s.Existing, s.Edited))
+                 SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
+                 Click(frm, "cmdEdit")
+                 Fill(frm, s.CodeBox, s.ChangedCode)
+                 Click(frm, "cmdSave")
+                 Assert.DoesNotContain(Messages, Function(m) m.Contains("đã tồn tại"))
+             End Sub)
+        Assert.Equal(1L, Count(s, s.ChangedCode, s.Edited))
+        Assert.Equal(1L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Delete_removes_the_selected_row(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Seed)
+        OnUI(Sub()
+                 Dim frm As Form = Open(menu)
+                 SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
+                 Click(frm, "cmdDelete")
+                 Assert.Empty(Column(Item(frm, s.Grid), s.CodeColumn))
+             End Sub)
+        Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+
+    <Theory, MemberData(NameOf(NamesWithInUse))>
+    Public Sub Delete_of_a_row_in_use_is_refused(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Seed)
+        UDB.Execute(s.InUse)
+        OnUI(Sub()
+                 Dim frm As Form = Open(menu)
+                 SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
+                 Messages.Clear()
+                 Click(frm, "cmdDelete")
+                 Assert.NotEmpty(Messages)
+             End Sub)
+        Assert.Equal(1L, Count(s, s.Existing))
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Cancel_saves_nothing_and_Close_closes(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        OnUI(Sub()
+                 Dim frm As Form = Open(menu)
+                 Click(frm, "cmdAdd")
+                 Fill(frm, s.NewRow)
+                 Click(frm, "cmdCancel")
+                 Assert.True(CType(Item(frm, "cmdAdd"), ToolStripItem).Visible)
+                 Assert.False(CType(Item(frm, "cmdSave"), ToolStripItem).Visible)
+                 Click(frm, "cmdClose")
+                 Assert.True(frm.IsDisposed)
+             End Sub)
+        Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+    End Sub
+End Class

@@ -1,0 +1,47 @@
+''' <summary>The jobs of the simple catalogue screens beyond the standard ones.</summary>
+Public Class SimpleCatalogueTests
+    Inherits UITest
+
+    <Fact>
+    Public Sub Khoa_shows_the_count_of_faculties_beside_the_grid()
+        UDB.Execute("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('T', 'Toán'), ('L', 'Lý')")
+        OnUI(Sub() Assert.Equal("2", Open(Of frmDMKhoa)("Danh mục khoa").txtTong_so.Text))
+    End Sub
+
+    <Fact>
+    Public Sub LoaiDichVu_takes_only_numbers_for_time_and_fee()
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMLoaiDichVu)("Danh mục loại dịch vụ")
+                 frm.cmdAdd.PerformClick()
+                 Fill(frm, "txtMa", "N1", "txtTen", "Xác nhận", "txtThoi_han", "hai", "txtMuc_phi", "mười")
+                 frm.cmdSave.PerformClick()
+                 Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtThoi_han))
+                 Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtMuc_phi))
+             End Sub)
+        Assert.Equal(0L, Scalar("SELECT count(*) FROM svLoaiDichVu"))
+    End Sub
+
+    <Fact>
+    Public Sub LoaiQuyetDinh_shows_the_kind_of_the_clicked_row()
+        UDB.Execute("INSERT INTO svLoaiQuyetDinh (Ma_QD, Ten_loai_QD, Hoc_tiep) VALUES ('HT', 'Học tiếp', true)")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMLoaiQuyetDinh)("Danh mục loại quyết định")
+                 frm.radThoi_hoc.Checked = True
+                 GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.DataGridViewDM, {New DataGridViewCellEventArgs(1, 0)})
+                 Assert.True(frm.radHoc_tiep.Checked)
+                 Assert.Equal("HT", frm.txtMa_QD.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LuongCoBan_takes_only_a_number_for_the_amount()
+        OnUI(Sub()
+                 Dim frm = Open(Of frmLuongCoBan)("Danh mục lương cơ bản")
+                 frm.cmdAdd.PerformClick()
+                 frm.txtLuongCoBan.Text = "một triệu"
+                 frm.cmdSave.PerformClick()
+                 Assert.NotEmpty(Messages)
+             End Sub)
+        Assert.Equal(0L, Scalar("SELECT count(*) FROM hrLuongCoBan"))
+    End Sub
+End Class
