@@ -35,6 +35,9 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục loại phụ cấp", 8, Function() New frmDMLoaiPhuCap)
             AddItem(danhMuc, "Danh mục loại quyết định", 9, Function() New frmDMLoaiQuyetDinh)
             AddItem(danhMuc, "Danh mục lương cơ bản", 10, Function() New frmLuongCoBan)
+            AddItem(danhMuc, "Danh mục sức khỏe", 11, Function() New frmDMSucKhoe)
+            AddItem(danhMuc, "Danh mục đối tượng học phí", 12, Function() New frmDMDoiTuongHocPhi(gFunctionID, gobjUser))
+            AddItem(danhMuc, "Danh mục khối đào tạo", 13, Function() New frmDMKhoiDaoTao(gFunctionID, gobjUser))
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

@@ -23,6 +23,8 @@ Public Class CatalogueTests
         Public TooLong As String
         ''' <summary>SQL that puts the Existing row in use, where the screen refuses such a delete.</summary>
         Public InUse As String
+        ''' <summary>False where the screen checks no duplicate.</summary>
+        Public Unique As Boolean = True
     End Class
 
     Public Shared ReadOnly Screens As New Dictionary(Of String, Screen) From {
@@ -69,7 +71,19 @@ Public Class CatalogueTests
             .Seed = "INSERT INTO hrLuongCoBan VALUES (1000000, '2025-01-01', NULL, true)", .Existing = "1000000",
             .NewRow = {"txtLuongCoBan", "1500000", "dtpTu_ngay", #1/1/2026#, "dtpDen_ngay", #12/31/2026#, "chkHieuLuc", True}, .NewCode = "1500000",
             .Added = "Tu_ngay = '2026-01-01' AND Den_ngay = '2026-12-31' AND Active",
-            .Edit = {"chkHieuLuc", False}, .Edited = "NOT Active", .ChangedCode = "1200000"}}
+            .Edit = {"chkHieuLuc", False}, .Edited = "NOT Active", .ChangedCode = "1200000"}},
+        {"Danh mục sức khỏe", New Screen With {.Table = "svSucKhoe", .CodeColumn = "Ma_suc_khoe", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svSucKhoe (Ma_suc_khoe, Ten_suc_khoe) VALUES ('E1', 'Loại A')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Loại B"}, .Added = "Ten_suc_khoe = 'Loại B'",
+            .Edit = {"txtTen", "Tốt"}, .Edited = "Ten_suc_khoe = 'Tốt'", .TooLong = "ABCDEF"}},
+        {"Danh mục đối tượng học phí", New Screen With {.Table = "svDoiTuongHocPhi", .CodeColumn = "Ten_doi_tuong_hoc_phi", .CodeBox = "txtTen",
+            .Seed = "INSERT INTO svDoiTuongHocPhi (Ten_doi_tuong_hoc_phi) VALUES ('E1')",
+            .NewRow = {}, .Edit = {}, .Edited = "true", .TooLong = New String("x"c, 51), .Unique = False,
+            .InUse = "INSERT INTO svDanhSachDoiTuongHocPhi (ID_doi_tuong_hoc_phi) SELECT ID_doi_tuong_hoc_phi FROM svDoiTuongHocPhi"}},
+        {"Danh mục khối đào tạo", New Screen With {.Table = "svKhoi", .CodeColumn = "Khoi", .CodeBox = "txtKhoi",
+            .Seed = "INSERT INTO svKhoi (Khoi, Ten_Khoi) VALUES ('E1', 'Khối A')",
+            .NewRow = {"txtKhoi", "N1", "txtTen", "Khối B"}, .Added = "Ten_Khoi = 'Khối B'",
+            .Edit = {"txtTen", "Khối A1"}, .Edited = "Ten_Khoi = 'Khối A1'", .TooLong = "ABCDEF"}}
     }
 
     Public Shared Function Names() As IEnumerable(Of Object())
@@ -78,6 +92,10 @@ Public Class CatalogueTests
 
     Public Shared Function NamesWithInUse() As IEnumerable(Of Object())
         Return Screens.Where(Function(s) s.Value.InUse IsNot Nothing).Select(Function(s) New Object() {s.Key})
+    End Function
+
+    Public Shared Function NamesWithUnique() As IEnumerable(Of Object())
+        Return Screens.Where(Function(s) s.Value.Unique).Select(Function(s) New Object() {s.Key})
     End Function
 
     Public Shared Function NamesWithTooLong() As IEnumerable(Of Object())
@@ -116,7 +134,7 @@ Public Class CatalogueTests
         Assert.Equal(1L, Count(s, s.NewCode, s.Added))
     End Sub
 
-    <Theory, MemberData(NameOf(Names))>
+    <Theory, MemberData(NameOf(NamesWithUnique))>
     Public Sub Add_with_a_code_that_exists_is_refused_and_stays_in_entry_mode(ByVal menu As String)
         Dim s As Screen = Screens(menu)
         UDB.Execute(s.Seed)

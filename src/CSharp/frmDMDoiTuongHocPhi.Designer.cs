@@ -23,7 +23,7 @@ namespace GarviLin.Catalogue
 			@add = false;
 			edit = false;
 			loaded = false;
-			cls = new GarviLin.BLL.Catalogue.clsDanh_muc();
+			cls = new GarviLin.BLL.clsDanh_muc();
 			CurrentID = "";
 			Index = -1;
 			ValueID = 0;

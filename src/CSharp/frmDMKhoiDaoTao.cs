@@ -1,10 +1,8 @@
 using System.Collections.Generic;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
-using GarviLin.BLL.Security;
-using GarviLin.BLL.Danh_muc;
+using GarviLin.BLL;
 using GarviLin.Entity.Entity;
-using GarviLin.Common;
 using GarviLin.Catalogue.My;
 using System.Drawing;
 using System.Diagnostics;

@@ -1,9 +1,7 @@
 using System;
-using GarviLin.BLL.Security;
-using GarviLin.BLL.Danh_muc;
+using GarviLin.BLL;
 using GarviLin.Entity.Entity;
 using System.Data;
-using GarviLin.Common;
 using Microsoft.VisualBasic;
 using GarviLin.Catalogue.My;
 using Microsoft.VisualBasic.CompilerServices;
@@ -366,7 +364,7 @@ namespace GarviLin.Catalogue
                     if (!CheckExist(ValueKhoi))
                     {
                         //Thêm
-                        int count = -(cls.CatalogueInsert(TableName, FieldKhoi, ValueKhoi, FieldTen, ValueTen) ? 1 : 0);
+                        int count = cls.CatalogueInsert(TableName, FieldKhoi, ValueKhoi, FieldTen, ValueTen) ? Conversions.ToInteger(cls.CatalogueLoad(TableName, FieldKhoi, ValueKhoi, "").Rows[0][FieldID]) : 0;
                         //Nếu có administor cho phép thêm dữ liệu vào cho Admin 
                         dt3 = cls.CatalogueLoad_STR("select * from htUsersAccessKhoi where ID_khoa=0 and Khoa_hoc=0 and ID_nganh=0 and ID_chuyen_nganh=0 and ID_Khoi="+count+" And UserID="+mdlCommon.gobjUser.UserID);
                         // The administrator is found by the user name ADMIN; only the first

@@ -20,7 +20,7 @@ namespace GarviLin.Catalogue
 
 		private const string HeadTen = "Tên đối tượng";
 
-		private BLL.Catalogue.clsDanh_muc cls;
+		private BLL.clsDanh_muc cls;
 		private string CurrentID;
 		private int Index;
 		private int ValueID;
@@ -34,7 +34,7 @@ namespace GarviLin.Catalogue
 			add = false;
 			edit = false;
 			loaded = false;
-			cls = new BLL.Catalogue.clsDanh_muc();
+			cls = new BLL.clsDanh_muc();
 			CurrentID = "";
 			Index = -1;
 			ValueID = 0;
