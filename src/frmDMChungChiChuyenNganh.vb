@@ -286,7 +286,7 @@ Public Class frmDMChungChiChuyenNganh
                 add = False
             ElseIf edit Then
                 GetValueFromUI()
-                cls.CatalogueUpdate(TableName, FieldID1, ValueID1, FieldID2, ValueID2, "", "")
+                cls.CatalogueUpdate_Option(TableName, FieldID1, DataGridViewDM.CurrentRow.Cells(FieldID1).Value, FieldID2, DataGridViewDM.CurrentRow.Cells(FieldID2).Value, "", "", "", "", "", "", "", "", "", "", "", "", "", "", FieldID1, ValueID1, FieldID2, ValueID2, "", "", "", "", "", "", "", "", "", "", "", "", "", "")
                 ReloadDataGridView()
                 edit = False
             End If

@@ -372,8 +372,8 @@ Public Class frmDMHeDaoTao
 
                 End If
                 '---Quy chế 43 -> Quy chế 81
-                If mQuy_che = "43" And txtQuyChe.Text = "81" Then
-                    ' Runs only when an edit moves a programme from regulation 43 to 81. For each
+                If mQuy_che = "43" And txtQuyChe.Text = "81" And Not edit Then
+                    ' Runs only when a saved edit moves a programme from regulation 43 to 81. For each
                     ' parameter code that has rows under both regulations, the 81 row takes the
                     ' value, user name and active flag of the 43 row. 81 rows with no matching 43
                     ' row are left as they are, and no rows are inserted.

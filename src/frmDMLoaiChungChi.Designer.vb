@@ -242,7 +242,6 @@ Partial Class frmDMLoaiChungChi
         Me.cmdGanChuyenNganh.Name = "cmdGanChuyenNganh"
         Me.cmdGanChuyenNganh.Size = New System.Drawing.Size(149, 22)
         Me.cmdGanChuyenNganh.Text = "Gán chuyên ngành"
-        Me.cmdGanChuyenNganh.Visible = False
         '
         'cmdClose
         '

@@ -38,6 +38,13 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục sức khỏe", 11, Function() New frmDMSucKhoe)
             AddItem(danhMuc, "Danh mục đối tượng học phí", 12, Function() New frmDMDoiTuongHocPhi(gFunctionID, gobjUser))
             AddItem(danhMuc, "Danh mục khối đào tạo", 13, Function() New frmDMKhoiDaoTao(gFunctionID, gobjUser))
+            AddItem(danhMuc, "Danh mục hệ đào tạo", 14, Function() New frmDMHeDaoTao(gFunctionID, gobjUser))
+            AddItem(danhMuc, "Danh mục ngành đào tạo", 15, Function() New frmDMNganhDaoTao)
+            AddItem(danhMuc, "Danh mục chuyên ngành", 16, Function() New frmDMChuyenNganh)
+            AddItem(danhMuc, "Danh mục khối kiến thức", 17, Function() New frmDMChuongTrinhDTKienThuc)
+            AddItem(danhMuc, "Danh mục loại chứng chỉ", 18, Function() New frmDMLoaiChungChi)
+            AddItem(danhMuc, "Danh mục chuyên ngành của chứng chỉ", 19, Function() New frmDMChungChiChuyenNganh)
+            AddItem(danhMuc, "Danh mục hình thức thi", 20, Function() New frmDMHinhThucThi)
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

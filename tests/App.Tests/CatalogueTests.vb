@@ -9,6 +9,10 @@ Public Class CatalogueTests
     Public Class Screen
         Public Table, CodeColumn, CodeBox As String
         Public Grid As String = "DataGridViewDM"
+        ''' <summary>SQL that every job runs first (the rows the screen's combos offer).</summary>
+        Public Setup As String = ""
+        ''' <summary>The required box the empty-field job clears, where it is not the code.</summary>
+        Public Required As String
         ''' <summary>SQL that inserts a row whose code is Existing.</summary>
         Public Seed As String
         Public Existing As String = "E1"
@@ -83,7 +87,38 @@ Public Class CatalogueTests
         {"Danh mục khối đào tạo", New Screen With {.Table = "svKhoi", .CodeColumn = "Khoi", .CodeBox = "txtKhoi",
             .Seed = "INSERT INTO svKhoi (Khoi, Ten_Khoi) VALUES ('E1', 'Khối A')",
             .NewRow = {"txtKhoi", "N1", "txtTen", "Khối B"}, .Added = "Ten_Khoi = 'Khối B'",
-            .Edit = {"txtTen", "Khối A1"}, .Edited = "Ten_Khoi = 'Khối A1'", .TooLong = "ABCDEF"}}
+            .Edit = {"txtTen", "Khối A1"}, .Edited = "Ten_Khoi = 'Khối A1'", .TooLong = "ABCDEF"}},
+        {"Danh mục hệ đào tạo", New Screen With {.Table = "svHe", .CodeColumn = "Ma_he", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svHe (Ma_he, Ten_he, Quy_che) VALUES ('E1', 'Chính quy', 43)",
+            .NewRow = {"txtMa", "N1", "txtTen", "Vừa làm vừa học", "txtQuyChe", "81", "txtBac_dao_tao", "Đại học"}, .Added = "Quy_che = 81 AND Ten_bac_dao_tao = 'Đại học'",
+            .Edit = {"txtTenEn", "Full-time"}, .Edited = "Ten_he_en = 'Full-time' AND Quy_che = 43", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svChuongTrinhDaoTao (ID_he) SELECT ID_he FROM svHe"}},
+        {"Danh mục ngành đào tạo", New Screen With {.Table = "svNganh", .CodeColumn = "Ma_nganh", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES ('E1', 'Công nghệ thông tin')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Toán học", "txtTenEn", "Mathematics"}, .Added = "Ten_nganh_en = 'Mathematics'",
+            .Edit = {"txtTenEn", "Information Technology"}, .Edited = "Ten_nganh_en = 'Information Technology'", .TooLong = New String("x"c, 51),
+            .InUse = "INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) SELECT 'C', 'CN', ID_nganh FROM svNganh"}},
+        {"Danh mục chuyên ngành", New Screen With {.Table = "svChuyenNganh", .CodeColumn = "Ma_chuyen_nganh", .CodeBox = "txtMa",
+            .Setup = "INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES ('CNTT', 'Công nghệ thông tin'), ('TOAN', 'Toán học')",
+            .Seed = "INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('E1', 'Hệ thống thông tin', 1)",
+            .NewRow = {"cmbParentsID", 2, "txtMa", "N1", "txtTen", "Toán ứng dụng"}, .Added = "ID_nganh = 2",
+            .Edit = {"txtTenEn", "Information Systems", "cmbParentsID", 2}, .Edited = "Chuyen_nganh_en = 'Information Systems' AND ID_nganh = 2", .TooLong = New String("x"c, 51),
+            .InUse = "INSERT INTO svLop (ID_chuyen_nganh) SELECT ID_chuyen_nganh FROM svChuyenNganh"}},
+        {"Danh mục khối kiến thức", New Screen With {.Table = "svChuongTrinhDaoTaoKienThuc", .CodeColumn = "Ten_kien_thuc", .CodeBox = "txtTen",
+            .Seed = "INSERT INTO svChuongTrinhDaoTaoKienThuc (Ten_kien_thuc) VALUES ('E1')",
+            .NewRow = {"txtTen_en", "Basic", "chkMonChuyenNganh", True}, .Added = "Ten_kien_thuc_en = 'Basic' AND Mon_chuyen_nganh",
+            .Edit = {"txtTen_en", "General", "chkMonChuyenNganh", True}, .Edited = "Ten_kien_thuc_en = 'General' AND Mon_chuyen_nganh", .TooLong = New String("x"c, 51)}},
+        {"Danh mục loại chứng chỉ", New Screen With {.Table = "svLoaiChungChi", .CodeColumn = "Ky_hieu", .CodeBox = "txtMa", .Required = "txtTen",
+            .Setup = "INSERT INTO svNhomChungChi (Nhom_chung_chi) VALUES ('Ngoại ngữ'), ('Tin học')",
+            .Seed = "INSERT INTO svLoaiChungChi (Ky_hieu, Loai_chung_chi, ID_nhom_chung_chi) VALUES ('E1', 'TOEIC', 1)",
+            .NewRow = {"cmbID_nhom_chung_chi", 2, "txtMa", "N1", "txtTen", "MOS"}, .Added = "ID_nhom_chung_chi = 2 AND Loai_chung_chi = 'MOS'",
+            .Edit = {"txtTen", "TOEFL"}, .Edited = "Loai_chung_chi = 'TOEFL'", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svLoaiChungChiDanhSachMon (ID_chung_chi) SELECT ID_chung_chi FROM svLoaiChungChi"}},
+        {"Danh mục hình thức thi", New Screen With {.Table = "svHinhThucThi", .CodeColumn = "Ma_hinh_thuc_thi", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svHinhThucThi (Ma_hinh_thuc_thi, Ten_hinh_thuc_thi) VALUES ('E1', 'Tự luận')",
+            .NewRow = {"txtMa", "N1", "txtTen", "Vấn đáp", "chkKhong_kiem_tra_trung", True}, .Added = "Khong_kiem_tra_trung_lich",
+            .Edit = {"txtGhi_chu", "Thi viết"}, .Edited = "Ghi_chu = 'Thi viết'", .TooLong = New String("x"c, 21),
+            .InUse = "INSERT INTO svToChucThi (ID_hinh_thuc_thi) SELECT ID_hinh_thuc_thi FROM svHinhThucThi"}}
     }
 
     Public Shared Function Names() As IEnumerable(Of Object())
@@ -119,6 +154,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(Names))>
     Public Sub List_shows_the_tables_rows(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
         OnUI(Sub() Assert.Equal({s.Existing}, Column(Item(Open(menu), s.Grid), s.CodeColumn)))
     End Sub
@@ -126,6 +162,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(Names))>
     Public Sub Add_saves_the_row_and_shows_it(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         OnUI(Sub()
                  Dim frm As Form = Add(menu, s.NewCode)
                  Assert.Equal({s.NewCode}, Column(Item(frm, s.Grid), s.CodeColumn))
@@ -137,6 +174,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(NamesWithUnique))>
     Public Sub Add_with_a_code_that_exists_is_refused_and_stays_in_entry_mode(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
         OnUI(Sub()
                  Dim frm As Form = Add(menu, s.Existing)
@@ -147,11 +185,16 @@ Public Class CatalogueTests
     End Sub
 
     <Theory, MemberData(NameOf(Names))>
-    Public Sub Save_with_an_empty_code_marks_it_and_saves_nothing(ByVal menu As String)
+    Public Sub Save_with_an_empty_required_field_marks_it_and_saves_nothing(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         OnUI(Sub()
-                 Dim frm As Form = Add(menu, "")
-                 Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, s.CodeBox)))
+                 Dim frm As Form = Open(menu)
+                 Click(frm, "cmdAdd")
+                 Fill(frm, s.NewRow)
+                 Fill(frm, s.CodeBox, s.NewCode, If(s.Required, s.CodeBox), "")
+                 Click(frm, "cmdSave")
+                 Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, If(s.Required, s.CodeBox))))
              End Sub)
         Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
     End Sub
@@ -159,6 +202,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(NamesWithTooLong))>
     Public Sub Save_with_a_code_too_long_marks_it_and_saves_nothing(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         OnUI(Sub()
                  Dim frm As Form = Add(menu, s.TooLong)
                  Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, s.CodeBox)))
@@ -169,6 +213,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(Names))>
     Public Sub Edit_saves_the_selected_row_then_a_new_code(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
         OnUI(Sub()
                  Dim frm As Form = Open(menu)
@@ -190,6 +235,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(Names))>
     Public Sub Delete_removes_the_selected_row(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
         OnUI(Sub()
                  Dim frm As Form = Open(menu)
@@ -203,6 +249,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(NamesWithInUse))>
     Public Sub Delete_of_a_row_in_use_is_refused(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
         UDB.Execute(s.InUse)
         OnUI(Sub()
@@ -218,6 +265,7 @@ Public Class CatalogueTests
     <Theory, MemberData(NameOf(Names))>
     Public Sub Cancel_saves_nothing_and_Close_closes(ByVal menu As String)
         Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
         OnUI(Sub()
                  Dim frm As Form = Open(menu)
                  Click(frm, "cmdAdd")

@@ -77,7 +77,21 @@ Public MustInherit Class UITest
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    Private ReadOnly onShown As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+
+    ''' <summary>Runs the action on the next form of type T that is shown (a dialog the screen opens), once.</summary>
+    Protected Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        onShown.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+    End Sub
+
     Private Sub AnswerMessages(ByVal sender As Object, ByVal e As EventArgs)
+        For Each pending In onShown.ToList()
+            Dim shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType() Is pending.Key AndAlso f.Visible AndAlso f.Modal)
+            If shown IsNot Nothing Then
+                onShown.Remove(pending)
+                shown.BeginInvoke(pending.Value, shown)
+            End If
+        Next
         For Each box As frmThongbao In Application.OpenForms.OfType(Of frmThongbao)().ToList()
             If box.Visible AndAlso box.DialogResult = DialogResult.None Then
                 Messages.Add(box.lblMessage.Text)
