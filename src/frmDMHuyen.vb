@@ -363,6 +363,7 @@ Public Class frmDMHuyen
                 VisibleCmd(False)
                 ' Disabling the grid keeps SelectionChanged from overwriting values being edited.
                 DataGridViewDM.Enabled = False
+                add = False
                 edit = True
             Else
                 Exit Sub

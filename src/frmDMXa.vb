@@ -224,6 +224,7 @@ Public Class frmDMXa
             EnableTextBox(True)
             VisibleCmd(False)
             DataGridViewDM.Enabled = False
+            [add] = False
             edit = True
         Catch ex As Exception
 

@@ -45,6 +45,8 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục loại chứng chỉ", 18, Function() New frmDMLoaiChungChi)
             AddItem(danhMuc, "Danh mục chuyên ngành của chứng chỉ", 19, Function() New frmDMChungChiChuyenNganh)
             AddItem(danhMuc, "Danh mục hình thức thi", 20, Function() New frmDMHinhThucThi)
+            AddItem(danhMuc, "Danh mục huyện", 21, Function() New frmDMHuyen)
+            AddItem(danhMuc, "Danh mục xã", 22, Function() New frmDMXa)
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

@@ -61,7 +61,8 @@ Namespace GarviLin.Catalogue
             While TypeOf focused Is ContainerControl
                 focused = CType(focused, ContainerControl).ActiveControl
             End While
-            If TypeOf focused Is ComboBox Then CType(focused, ComboBox).SelectedIndex = -1
+            ' A bound combo goes back to its first item after the first -1; the second one holds.
+            If TypeOf focused Is ComboBox Then CType(focused, ComboBox).SelectedIndex = -1 : CType(focused, ComboBox).SelectedIndex = -1
         End Sub
 
         ''' <summary>True (the key is refused) for anything but a digit, a control key or a character of allowed.</summary>

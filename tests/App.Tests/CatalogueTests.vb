@@ -118,7 +118,18 @@ Public Class CatalogueTests
             .Seed = "INSERT INTO svHinhThucThi (Ma_hinh_thuc_thi, Ten_hinh_thuc_thi) VALUES ('E1', 'Tự luận')",
             .NewRow = {"txtMa", "N1", "txtTen", "Vấn đáp", "chkKhong_kiem_tra_trung", True}, .Added = "Khong_kiem_tra_trung_lich",
             .Edit = {"txtGhi_chu", "Thi viết"}, .Edited = "Ghi_chu = 'Thi viết'", .TooLong = New String("x"c, 21),
-            .InUse = "INSERT INTO svToChucThi (ID_hinh_thuc_thi) SELECT ID_hinh_thuc_thi FROM svHinhThucThi"}}
+            .InUse = "INSERT INTO svToChucThi (ID_hinh_thuc_thi) SELECT ID_hinh_thuc_thi FROM svHinhThucThi"}},
+        {"Danh mục huyện", New Screen With {.Table = "svHuyen", .CodeColumn = "ID_huyen", .CodeBox = "txtMa",
+            .Setup = "INSERT INTO svTinh VALUES ('01', 'Hà Nội'), ('79', 'TP Hồ Chí Minh')",
+            .Seed = "INSERT INTO svHuyen (ID_huyen, Ten_huyen, ID_tinh) VALUES ('E1', 'Ba Đình', '01')",
+            .NewRow = {"cmbParentsID", "01", "txtMa", "N1", "txtTen", "Hoàn Kiếm"}, .Added = "ID_tinh = '01'",
+            .Edit = {"txtTenEn", "Ba Dinh"}, .Edited = "Ten_huyen_en = 'Ba Dinh'", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('X', 'Phúc Xá', 'E1')"}},
+        {"Danh mục xã", New Screen With {.Table = "svXa", .CodeColumn = "ID_xa", .CodeBox = "txtMa",
+            .Setup = "INSERT INTO svTinh VALUES ('01', 'Hà Nội'); INSERT INTO svHuyen (ID_huyen, Ten_huyen, ID_tinh) VALUES ('001', 'Ba Đình', '01'), ('002', 'Hoàn Kiếm', '01')",
+            .Seed = "INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('E1', 'Phúc Xá', '001')",
+            .NewRow = {"cmbParentsID", "001", "txtMa", "N1", "txtTen", "Trúc Bạch"}, .Added = "ID_huyen = '001'",
+            .Edit = {"txtTenEn", "Phuc Xa"}, .Edited = "Ten_xa_en = 'Phuc Xa'", .TooLong = "ABCDEF"}}
     }
 
     Public Shared Function Names() As IEnumerable(Of Object())
