@@ -332,7 +332,7 @@ Public Class frmDMXepHangTotNghiep
             ' ValueID, the key passed to CatalogueDelete, comes from the row read by this check.
             If Not CheckSelectedGridView() Then Exit Sub
             Dim oDanhMuc As New DanhMuc_BLL
-            Dim dt As DataTable = oDanhMuc.DanhMuc_Load("select distinct ID_xep_loai from svDanhSachTotNghiep")
+            Dim dt As DataTable = oDanhMuc.DanhMuc_Load("select distinct ID_xep_loai from svDanhSachTotNghiep where ID_xep_loai = " & ValueID)
             If dt.Rows.Count > 0 Then
                 Thongbao("Danh mục đã sử dụng, bạn không thể xóa !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             Else

@@ -415,6 +415,7 @@ Partial Class frmDMXepHangTotNghiepThangDiem10
         '
         'ID_he
         '
+        Me.ID_he.DataPropertyName = "ID_he"
         resources.ApplyResources(Me.ID_he, "ID_he")
         Me.ID_he.Name = "ID_he"
         Me.ID_he.ReadOnly = True

@@ -248,9 +248,8 @@ Public Class frmDMXepHangTotNghiepThangDiem10
         Try
             If CheckSelectedGridView() Then
                 Dim xepHang As New DanhMuc_BLL
-                ' Deletion goes ahead only when svDanhSachTotNghiep has no rows at all. The query
-                ' does not filter by the selected band.
-                Dim dtXepHang As DataTable = xepHang.DanhMuc_Load("select distinct ID_xep_loai from svDanhSachTotNghiep")
+                ' Deletion goes ahead only when no svDanhSachTotNghiep row uses the selected band.
+                Dim dtXepHang As DataTable = xepHang.DanhMuc_Load("select distinct ID_xep_loai from svDanhSachTotNghiep where ID_xep_loai = " & ValueID)
                 If dtXepHang.Rows.Count <= 0 Then
                     If cls.CatalogueDelete(TableName, FieldID, ValueID) Then
                         ReloadDataGridView()

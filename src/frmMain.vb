@@ -47,6 +47,13 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục hình thức thi", 20, Function() New frmDMHinhThucThi)
             AddItem(danhMuc, "Danh mục huyện", 21, Function() New frmDMHuyen)
             AddItem(danhMuc, "Danh mục xã", 22, Function() New frmDMXa)
+            AddItem(danhMuc, "Danh mục điểm quy đổi", 23, Function() New frmDMDiemQuyDoi)
+            AddItem(danhMuc, "Danh mục điểm rèn luyện quy đổi", 24, Function() New frmDMDiemRenLuyenQuyDoi)
+            AddItem(danhMuc, "Danh mục xếp hạng tốt nghiệp", 25, Function() New frmDMXepHangTotNghiep)
+            AddItem(danhMuc, "Danh mục xếp hạng tốt nghiệp thang điểm 10", 26, Function() New frmDMXepHangTotNghiepThangDiem10)
+            AddItem(danhMuc, "Danh mục xếp loại học tập", 27, Function() New frmDMXepLoaiHocTap)
+            AddItem(danhMuc, "Danh mục xếp loại học tập thang điểm 10", 28, Function() New frmDMXepLoaiHocTapThang10)
+            AddItem(danhMuc, "Danh mục loại rèn luyện", 29, Function() New frmDMLoaiRenLuyen)
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

@@ -31,6 +31,8 @@ Public Class CatalogueTests
         Public Unique As Boolean = True
     End Class
 
+    Private Const Systems As String = "INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CQ', 'Chính quy'), ('VL', 'Vừa làm vừa học')"
+
     Public Shared ReadOnly Screens As New Dictionary(Of String, Screen) From {
         {"Danh mục dân tộc", New Screen With {.Table = "svDanToc", .CodeColumn = "Ma_dan_toc", .CodeBox = "txtMa",
             .Seed = "INSERT INTO svDanToc (Ma_dan_toc, Dan_toc) VALUES ('E1', 'Kinh')",
@@ -129,7 +131,38 @@ Public Class CatalogueTests
             .Setup = "INSERT INTO svTinh VALUES ('01', 'Hà Nội'); INSERT INTO svHuyen (ID_huyen, Ten_huyen, ID_tinh) VALUES ('001', 'Ba Đình', '01'), ('002', 'Hoàn Kiếm', '01')",
             .Seed = "INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('E1', 'Phúc Xá', '001')",
             .NewRow = {"cmbParentsID", "001", "txtMa", "N1", "txtTen", "Trúc Bạch"}, .Added = "ID_huyen = '001'",
-            .Edit = {"txtTenEn", "Phuc Xa"}, .Edited = "Ten_xa_en = 'Phuc Xa'", .TooLong = "ABCDEF"}}
+            .Edit = {"txtTenEn", "Phuc Xa"}, .Edited = "Ten_xa_en = 'Phuc Xa'", .TooLong = "ABCDEF"}},
+        {"Danh mục điểm quy đổi", New Screen With {.Table = "svDiemQuyDoi", .CodeColumn = "Xep_loai", .CodeBox = "txtMa", .Unique = False, .Setup = Systems,
+            .Seed = "INSERT INTO svDiemQuyDoi (Xep_loai, Diem_chu, Diem_so, Tu_diem, Den_diem, ID_he) VALUES ('E1', 'A', 4, 8.5, 10, 1)",
+            .NewRow = {"cmbID_he", 1, "txtMa", "N1", "txtTen", "B", "txtOther", "3", "txtOther1", "7", "txtOther2", "8.4", "chkOther3", True}, .Added = "Diem_chu = 'B' AND Tu_diem = 7 AND Tich_luy AND ID_he = 1",
+            .Edit = {"txtOther", "3.5"}, .Edited = "Diem_so = 3.5", .TooLong = New String("x"c, 51)}},
+        {"Danh mục điểm rèn luyện quy đổi", New Screen With {.Table = "svDiemRenluyenQuyDoi", .CodeColumn = "Xep_loai", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svDiemRenluyenQuyDoi (Xep_loai, Tu_Diem, Den_diem, Diem_cong10, Diem_cong4) VALUES ('E1', 90, 100, 1, 0.5)",
+            .NewRow = {"txtMa", "N1", "txtTen", "80", "txtOther", "89", "txtOther1", "0.5", "txtOther2", "0.2"}, .Added = "Tu_Diem = 80 AND Diem_cong4 = 0.2",
+            .Edit = {"txtOther1", "0.8"}, .Edited = "Diem_cong10 = 0.8", .TooLong = New String("x"c, 51)}},
+        {"Danh mục xếp hạng tốt nghiệp", New Screen With {.Table = "svXepHangTotNghiep", .CodeColumn = "Xep_hang", .CodeBox = "txtTen_xep_loai", .Setup = Systems,
+            .Seed = "INSERT INTO svXepHangTotNghiep (Ma_xep_hang, Xep_hang, Tu_diem, Den_diem, Tu_diem_thang10, Den_diem_thang10, ID_he) VALUES ('XS', 'E1', 3.6, 4, 9, 10, 1)",
+            .NewRow = {"cmbID_he", 1, "txtKyHieu", "G", "txtTen_xep_loai", "N1", "txtTuDiem", "3.2", "txtDenDiem", "3.59", "txtTuDiem_10", "8", "txtDenDiem_10", "8.99"}, .Added = "Ma_xep_hang = 'G' AND Tu_diem_thang10 = 8 AND ID_he = 1",
+            .Edit = {"txtMaEn", "Excellent"}, .Edited = "Xep_hang_en = 'Excellent'", .TooLong = New String("x"c, 51),
+            .InUse = "INSERT INTO svDanhSachTotNghiep (ID_xep_loai) SELECT ID_xep_hang FROM svXepHangTotNghiep"}},
+        {"Danh mục xếp hạng tốt nghiệp thang điểm 10", New Screen With {.Table = "svXepHangTotNghiepThangDiem10", .CodeColumn = "Ma_xep_hang", .CodeBox = "txtMa", .Setup = Systems,
+            .Seed = "INSERT INTO svXepHangTotNghiepThangDiem10 (Ma_xep_hang, Xep_hang, Tu_diem, Den_diem, ID_he) VALUES ('XS', 'Xuất sắc', 9, 10, 1)", .Existing = "XS",
+            .NewRow = {"cmbID_he", 1, "txtTen", "Giỏi", "txtTuDiem_10", "8", "txtDenDiem_10", "8.9"}, .NewCode = "GI", .Added = "Xep_hang = 'Giỏi' AND ID_he = 1",
+            .Edit = {"txtTenEn", "Excellent"}, .Edited = "Xep_hang_en = 'Excellent' AND ID_he = 1", .ChangedCode = "TB", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svDanhSachTotNghiep (ID_xep_loai) SELECT ID_xep_hang FROM svXepHangTotNghiepThangDiem10"}},
+        {"Danh mục xếp loại học tập", New Screen With {.Table = "svXepLoaiHocTap", .CodeColumn = "Xep_loai", .CodeBox = "txtTen_xep_loai", .Setup = Systems,
+            .Seed = "INSERT INTO svXepLoaiHocTap (Xep_loai, Tu_diem, Den_diem, ID_he) VALUES ('E1', 3.6, 4, 1)",
+            .NewRow = {"cmbID_he", 1, "txtTen_xep_loai", "N1", "txtTuDiem", "3.2", "txtDenDiem", "3.5"}, .Added = "Tu_diem = 3.2 AND ID_he = 1",
+            .Edit = {"txtMaEn", "Excellent"}, .Edited = "Xep_loai_en = 'Excellent'", .TooLong = New String("x"c, 51)}},
+        {"Danh mục xếp loại học tập thang điểm 10", New Screen With {.Table = "svXepLoaiHocTapThangDiem10", .CodeColumn = "Ma_xep_loai", .CodeBox = "txtMa", .Setup = Systems,
+            .Seed = "INSERT INTO svXepLoaiHocTapThangDiem10 (ID_he, Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES (1, 'XS', 'Xuất sắc', 9, 10)", .Existing = "XS",
+            .NewRow = {"cmbID_he", "1", "txtTen", "Giỏi", "txtTuDiem", "8", "txtDenDiem", "8.9"}, .NewCode = "GI", .Added = "Xep_loai = 'Giỏi' AND ID_he = 1",
+            .Edit = {"txtMaEn", "Excellent"}, .Edited = "Xep_loai_en = 'Excellent'", .ChangedCode = "KH", .TooLong = "ABCDEF"}},
+        {"Danh mục loại rèn luyện", New Screen With {.Table = "svLoaiRenLuyen", .CodeColumn = "Ky_hieu", .CodeBox = "txtMa",
+            .Seed = "INSERT INTO svLoaiRenLuyen (ID_cap_rl, Ky_hieu, Ten_loai, Diem) VALUES (7, 'E1', 'Ý thức học tập', 20)",
+            .NewRow = {"txtMa", "N1", "txtTen", "Chấp hành nội quy", "txtOther", "25", "chkTinhDiem", True}, .Added = "Diem = 25 AND Tinh_diem AND ID_cap_rl = 7",
+            .Edit = {"txtOther", "-5", "chkDiemTru", True}, .Edited = "Diem = -5 AND Diem_tru", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svDiemRenLuyen (ID_loai_rl) SELECT ID_loai_rl FROM svLoaiRenLuyen"}}
     }
 
     Public Shared Function Names() As IEnumerable(Of Object())
