@@ -139,7 +139,11 @@ Public Class frmDMLoaiGiayToKhoaHoc
     ''' </summary>
     Private Sub ReloadDataGridView()
         Dim strSQL As String = "SELECT  a.*,Ten_he,Ten_giay_to FROM svHosoyeucau a inner join svhe b on a.id_he=b.ID_he inner join svloaigiayto c on a.id_giay_to=c.id_giay_to "
+        ' As in the combo handler, SelectionChanged stays out of the rebinding: it would set the
+        ' combos, whose handler rebinds the grid again under it.
+        Loader = False
         grdDMGiayto.DataSource = cls.CatalogueLoad_STR(strSQL).DefaultView
+        Loader = True
         VisibleCmd(True)
         grdDMGiayto.Enabled = True
         SetValueFromUI()
@@ -242,6 +246,7 @@ Public Class frmDMLoaiGiayToKhoaHoc
             SetQuyenTruyCap(cmdSave, Nothing, Nothing, Nothing)
             ' Set last so the combo handlers above stay inactive until every list is filled.
             Loader = True
+            cmbID_he_SelectedIndexChanged(Nothing, Nothing)
             VisibleCmd(True)
 
         Catch ex As Exception
@@ -319,8 +324,8 @@ Public Class frmDMLoaiGiayToKhoaHoc
                     ' A changed key is written only when no row with the new key exists. Otherwise
                     ' edit stays True so the user can correct the choice.
                     If Not CheckExist(cmbLoai_giay_to.SelectedValue, cmbID_he.SelectedValue, cmbKhoa_hoc.SelectedValue) Then
+                        cls.CatalogueUpdate_Option("svHoSoYeuCau", "ID_giay_to", CStr(mID_giay_to), "ID_he", CStr(mId_he), "Khoa_hoc", CStr(mKhoa_hoc), "", "", "", "", "", "", "", "", "", "", "", "", "ID_giay_to", cmbLoai_giay_to.SelectedValue, "ID_he", cmbID_he.SelectedValue, "Khoa_hoc", cmbKhoa_hoc.SelectedValue, "", "", "", "", "", "", "", "", "", "", "", "")
                         GetValueFromUI()
-                        cls.CatalogueUpdate_Option("svHoSoYeuCau", "ID_giay_to", CStr(mID_giay_to), "ID_he", CStr(mId_he), "Khoa_hoc", CStr(mKhoa_hoc), "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
                         ReloadDataGridView()
                         edit = False
                     End If

@@ -189,7 +189,7 @@ Public Class frmDMThanhPhanMon
     End Function
     Private Function CheckExist(ByVal Ky_hieu As String) As Boolean
         Ky_hieu = txtKy_hieu.Text
-        If cls.CheckExist_Ma("svThanhPhanMon", "Ten_thanh_phan", "Ky_hieu") Then
+        If cls.CheckExist_Ma("svThanhPhanMon", "Ky_hieu", Ky_hieu) Then
             Thongbao("""" + Ky_hieu + """" + " đã tồn tại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return True
         End If
@@ -291,7 +291,7 @@ Public Class frmDMThanhPhanMon
             If add = True Then
                 GetValueFromUI()
                 If CheckExist(txtKy_hieu.Text) = True Then
-                    cls.CatalogueUpdate("svThanhPhanMon", "ID_thanh_phan", mID_thanh_phan, "STT", mSTT, "Ky_hieu", mKy_hieu, "Ten_thanh_phan", mTen_thanh_phan, "Ty_le", mTy_le, "Ty_le_nhom", mTy_le_nhom, "Nhom_thanh_phan", mNhom_thanh_phan, "Chuyen_can", mChuyen_can, "Chon_mac_dinh", mChon_mac_dinh, "Thuc_hanh", mThuc_hanh)
+                    Return
                 Else
                     cls.CatalogueInsert("svThanhPhanMon", "STT", mSTT, "Ky_hieu", mKy_hieu, "Ten_thanh_phan", mTen_thanh_phan, "Ty_le", mTy_le, "Ty_le_nhom", mTy_le_nhom, "Nhom_thanh_phan", mNhom_thanh_phan, "Chuyen_can", mChuyen_can, "Chon_mac_dinh", mChon_mac_dinh, "Thuc_hanh", mThuc_hanh)
                 End If

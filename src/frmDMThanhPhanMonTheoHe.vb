@@ -303,10 +303,11 @@ Public Class frmDMThanhPhanMonTheoHe
                 ReloadDataGridView()
                 add = False
             ElseIf edit = True Then
+                Dim selectedThanhPhan As Integer = mID_thanh_phan, selectedHe As Integer = mID_he
                 GetValueFromUI()
-                ' The update finds its row by the ID_thanh_phan and ID_he pair read from the
-                ' controls, and it rewrites only the five value columns.
-                cls.CatalogueUpdate_Option("svThanhPhanMonTheoHe", "ID_thanh_phan", mID_thanh_phan, "ID_he", mID_he, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "STT", mSTT, "Ty_le", mTy_le, "Ty_le_nhom", mTy_le_nhom, "Nhom_thanh_phan", mNhom_thanh_phan, "Chon_mac_dinh", mChon_mac_dinh, "", "", "", "", "", "", "", "")
+                ' The update finds its row by the ID_thanh_phan and ID_he pair of the selected
+                ' row, and it rewrites only the five value columns.
+                cls.CatalogueUpdate_Option("svThanhPhanMonTheoHe", "ID_thanh_phan", selectedThanhPhan, "ID_he", selectedHe, "", "", "", "", "", "", "", "", "", "", "", "", "", "", "STT", mSTT, "Ty_le", mTy_le, "Ty_le_nhom", mTy_le_nhom, "Nhom_thanh_phan", mNhom_thanh_phan, "Chon_mac_dinh", mChon_mac_dinh, "", "", "", "", "", "", "", "")
                 ReloadDataGridView()
                 edit = False
             End If

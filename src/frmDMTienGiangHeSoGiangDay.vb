@@ -306,7 +306,7 @@ Public Class frmDMTienGiangHeSoGiangDay
         Dim NewTable As New DataTable
         ' Only ID_he and Ten_he are copied out of svHe into this two-column table for the training
         ' system combo.
-        NewTable.Columns.Add("ID", GetType(String))
+        NewTable.Columns.Add("ID", GetType(Integer))
         NewTable.Columns.Add("Ten", GetType(String))
 
         For i As Integer = 0 To Table.Rows.Count - 1

@@ -54,6 +54,12 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục xếp loại học tập", 27, Function() New frmDMXepLoaiHocTap)
             AddItem(danhMuc, "Danh mục xếp loại học tập thang điểm 10", 28, Function() New frmDMXepLoaiHocTapThang10)
             AddItem(danhMuc, "Danh mục loại rèn luyện", 29, Function() New frmDMLoaiRenLuyen)
+            AddItem(danhMuc, "Danh mục thành phần môn", 30, Function() New frmDMThanhPhanMon)
+            AddItem(danhMuc, "Danh mục thành phần môn theo hệ", 31, Function() New frmDMThanhPhanMonTheoHe)
+            AddItem(danhMuc, "Danh mục loại giấy tờ", 32, Function() New frmDMLoaiGiayTo)
+            AddItem(danhMuc, "Danh mục giấy tờ yêu cầu theo khóa học", 33, Function() New frmDMLoaiGiayToKhoaHoc)
+            AddItem(danhMuc, "Danh mục hệ số tiền giảng theo sĩ số", 34, Function() New frmDMTienGiangHeSoGiangDay)
+            AddItem(danhMuc, "Danh mục hệ số tiền giảng theo tiết", 35, Function() New frmDMTienGiangHeSoTiet)
             menu.Items.Add(danhMuc)
             Controls.Add(menu)
             MainMenuStrip = menu

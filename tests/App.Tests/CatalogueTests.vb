@@ -29,8 +29,11 @@ Public Class CatalogueTests
         Public InUse As String
         ''' <summary>False where the screen checks no duplicate.</summary>
         Public Unique As Boolean = True
+        ''' <summary>False where the code box is locked while editing.</summary>
+        Public CodeEditable As Boolean = True
     End Class
 
+    Private Shared ReadOnly SchoolYear As String = If(Today.Month >= 9, Today.Year, Today.Year - 1) & "-" & If(Today.Month >= 9, Today.Year + 1, Today.Year)
     Private Const Systems As String = "INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CQ', 'Chính quy'), ('VL', 'Vừa làm vừa học')"
 
     Public Shared ReadOnly Screens As New Dictionary(Of String, Screen) From {
@@ -124,13 +127,13 @@ Public Class CatalogueTests
         {"Danh mục huyện", New Screen With {.Table = "svHuyen", .CodeColumn = "ID_huyen", .CodeBox = "txtMa",
             .Setup = "INSERT INTO svTinh VALUES ('01', 'Hà Nội'), ('79', 'TP Hồ Chí Minh')",
             .Seed = "INSERT INTO svHuyen (ID_huyen, Ten_huyen, ID_tinh) VALUES ('E1', 'Ba Đình', '01')",
-            .NewRow = {"cmbParentsID", "01", "txtMa", "N1", "txtTen", "Hoàn Kiếm"}, .Added = "ID_tinh = '01'",
+            .NewRow = {"cmbParentsID", "01", "txtMa", "N1", "txtTen", "Hoàn Kiếm"}, .Added = "ID_tinh = '01' AND Ten_huyen = 'Hoàn Kiếm'",
             .Edit = {"txtTenEn", "Ba Dinh"}, .Edited = "Ten_huyen_en = 'Ba Dinh'", .TooLong = "ABCDEF",
             .InUse = "INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('X', 'Phúc Xá', 'E1')"}},
         {"Danh mục xã", New Screen With {.Table = "svXa", .CodeColumn = "ID_xa", .CodeBox = "txtMa",
             .Setup = "INSERT INTO svTinh VALUES ('01', 'Hà Nội'); INSERT INTO svHuyen (ID_huyen, Ten_huyen, ID_tinh) VALUES ('001', 'Ba Đình', '01'), ('002', 'Hoàn Kiếm', '01')",
             .Seed = "INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('E1', 'Phúc Xá', '001')",
-            .NewRow = {"cmbParentsID", "001", "txtMa", "N1", "txtTen", "Trúc Bạch"}, .Added = "ID_huyen = '001'",
+            .NewRow = {"cmbParentsID", "001", "txtMa", "N1", "txtTen", "Trúc Bạch"}, .Added = "ID_huyen = '001' AND Ten_xa = 'Trúc Bạch'",
             .Edit = {"txtTenEn", "Phuc Xa"}, .Edited = "Ten_xa_en = 'Phuc Xa'", .TooLong = "ABCDEF"}},
         {"Danh mục điểm quy đổi", New Screen With {.Table = "svDiemQuyDoi", .CodeColumn = "Xep_loai", .CodeBox = "txtMa", .Unique = False, .Setup = Systems,
             .Seed = "INSERT INTO svDiemQuyDoi (Xep_loai, Diem_chu, Diem_so, Tu_diem, Den_diem, ID_he) VALUES ('E1', 'A', 4, 8.5, 10, 1)",
@@ -162,7 +165,25 @@ Public Class CatalogueTests
             .Seed = "INSERT INTO svLoaiRenLuyen (ID_cap_rl, Ky_hieu, Ten_loai, Diem) VALUES (7, 'E1', 'Ý thức học tập', 20)",
             .NewRow = {"txtMa", "N1", "txtTen", "Chấp hành nội quy", "txtOther", "25", "chkTinhDiem", True}, .Added = "Diem = 25 AND Tinh_diem AND ID_cap_rl = 7",
             .Edit = {"txtOther", "-5", "chkDiemTru", True}, .Edited = "Diem = -5 AND Diem_tru", .TooLong = "ABCDEF",
-            .InUse = "INSERT INTO svDiemRenLuyen (ID_loai_rl) SELECT ID_loai_rl FROM svLoaiRenLuyen"}}
+            .InUse = "INSERT INTO svDiemRenLuyen (ID_loai_rl) SELECT ID_loai_rl FROM svLoaiRenLuyen"}},
+        {"Danh mục thành phần môn", New Screen With {.Table = "svThanhPhanMon", .CodeColumn = "Ky_hieu", .CodeBox = "txtKy_hieu", .Grid = "grdThanhPhanMon",
+            .Seed = "INSERT INTO svThanhPhanMon (STT, Ky_hieu, Ten_thanh_phan, Ty_le) VALUES (1, 'E1', 'Chuyên cần', 10)",
+            .NewRow = {"txtKy_hieu", "N1", "txtTen_TP", "Giữa kỳ", "txtSo_TT", "2", "txtTy_le", "30", "txtTy_le_nhom", "0", "txtNhom_thanh_phan", "1", "chkThuc_hanh", True}, .Added = "Ty_le = 30 AND Thuc_hanh",
+            .Edit = {"txtTy_le", "20", "chkChuyen_can", True}, .Edited = "Ty_le = 20 AND Chuyen_can", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svDiem (ID_sv) VALUES (1); INSERT INTO svDiemThanhPhan (ID_diem, ID_thanh_phan) SELECT 1, ID_thanh_phan FROM svThanhPhanMon"}},
+        {"Danh mục loại giấy tờ", New Screen With {.Table = "svLoaiGiayTo", .CodeColumn = "Ma_giay_To", .CodeBox = "txtMa", .Setup = Systems & "; INSERT INTO htPhong (Phong) VALUES ('Phòng đào tạo')",
+            .Seed = "INSERT INTO svLoaiGiayTo (Ma_giay_To, Ten_giay_to, ID_he) VALUES ('E1', 'Giấy khai sinh', 1)",
+            .NewRow = {"txtMa", "N1", "txtTen", "Học bạ", "txtSTT", "2", "txtNhom", "1", "chkBat_buoc", True, "cmbID_phong_ban", 1}, .Added = "Nhom = 1 AND Bat_buoc AND ID_he = 1 AND ID_phong = 1",
+            .Edit = {"txtGhi_chu", "Bản sao", "chkTuyen_sinh", True}, .Edited = "Ghi_chu = 'Bản sao' AND Tuyen_sinh", .TooLong = "ABCDEF",
+            .InUse = "INSERT INTO svGiayToNop (ID_giay_to) SELECT ID_giay_to FROM svLoaiGiayTo"}},
+        {"Danh mục hệ số tiền giảng theo sĩ số", New Screen With {.Table = "tkbTienGiangHeSoGiangDay", .CodeColumn = "Tu_sv", .CodeBox = "txtTu", .Setup = Systems, .CodeEditable = False,
+            .Seed = "INSERT INTO tkbTienGiangHeSoGiangDay (Nam_hoc, ID_he, Tu_sv, Den_sv, He_so_sv) VALUES ('" & SchoolYear & "', 1, 10, 40, 1)", .Existing = "10",
+            .NewRow = {"cmbNam_hoc", SchoolYear, "CmbHe", 1, "txtTu", "10", "txtDen", "40", "txtHeSo", "1.2"}, .NewCode = "5", .Added = "He_so_sv = 1.2 AND ID_he = 1 AND Den_sv = 40",
+            .Edit = {"txtHeSo", "1.5"}, .Edited = "He_so_sv = 1.5", .TooLong = "1234"}},
+        {"Danh mục hệ số tiền giảng theo tiết", New Screen With {.Table = "tkbTienGiangHeSoTiet", .CodeColumn = "Tu_tiet", .CodeBox = "txtTu", .CodeEditable = False,
+            .Seed = "INSERT INTO tkbTienGiangHeSoTiet (Nam_hoc, Tu_tiet, Den_tiet, He_so_tiet) VALUES ('" & SchoolYear & "', 1, 45, 1)", .Existing = "1",
+            .NewRow = {"cmbNam_hoc", SchoolYear, "txtTu", "1", "txtDen", "45", "txtHeSo", "1.2"}, .NewCode = "2", .Added = "He_so_tiet = 1.2 AND Den_tiet = 45",
+            .Edit = {"txtHeSo", "1.5"}, .Edited = "He_so_tiet = 1.5", .TooLong = "1234"}}
     }
 
     Public Shared Function Names() As IEnumerable(Of Object())
@@ -222,10 +243,11 @@ Public Class CatalogueTests
         UDB.Execute(s.Seed)
         OnUI(Sub()
                  Dim frm As Form = Add(menu, s.Existing)
-                 Assert.Contains(Messages, Function(m) m.Contains("đã tồn tại"))
+                 Assert.Contains(Messages, Function(m) m.Contains("đã tồn tại") OrElse m = "Dữ liệu bị trùng!")
                  Assert.True(CType(Item(frm, "cmdSave"), ToolStripItem).Visible)
              End Sub)
         Assert.Equal(1L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
+        Assert.Equal(0L, Count(s, s.Existing, s.Added))
     End Sub
 
     <Theory, MemberData(NameOf(Names))>
@@ -266,13 +288,14 @@ Public Class CatalogueTests
                  Fill(frm, s.Edit)
                  Click(frm, "cmdSave")
                  Assert.Equal(1L, Count(s, s.Existing, s.Edited))
+                 If Not s.CodeEditable Then Return
                  SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
                  Click(frm, "cmdEdit")
                  Fill(frm, s.CodeBox, s.ChangedCode)
                  Click(frm, "cmdSave")
                  Assert.DoesNotContain(Messages, Function(m) m.Contains("đã tồn tại"))
              End Sub)
-        Assert.Equal(1L, Count(s, s.ChangedCode, s.Edited))
+        Assert.Equal(1L, Count(s, If(s.CodeEditable, s.ChangedCode, s.Existing), s.Edited))
         Assert.Equal(1L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
     End Sub
 
