@@ -61,6 +61,11 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục hệ số tiền giảng theo sĩ số", 34, Function() New frmDMTienGiangHeSoGiangDay)
             AddItem(danhMuc, "Danh mục hệ số tiền giảng theo tiết", 35, Function() New frmDMTienGiangHeSoTiet)
             menu.Items.Add(danhMuc)
+            Dim congCu As New ToolStripMenuItem("Công cụ")
+            AddItem(congCu, "Môn sinh viên không học", 36, Function() New frmTool)
+            AddItem(congCu, "Chuyển sinh viên sang lớp chuyên ngành", 37, Function() New frmTool1)
+            AddItem(congCu, "Kiểm tra trùng lịch lớp tín chỉ", 38, Function() New frmTool2)
+            menu.Items.Add(congCu)
             Controls.Add(menu)
             MainMenuStrip = menu
             Text = "Danh mục"

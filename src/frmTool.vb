@@ -144,7 +144,7 @@ Public Class frmTool
                 Sql &= " and id_mon=" & cmbID_mon.SelectedValue
             End If
             If Option3.Checked Then
-                Sql &= "AND id_sv IN(SELECT a.id_sv" _
+                Sql &= " AND id_sv IN(SELECT a.id_sv" _
                                 & " FROM svHoSoSinhVien a inner join svDanhSach b on a.id_sv=b.id_sv inner join svlop c on c.id_lop=b.id_lop" _
                                 & " WHERE c.ID_lop =" & cmbID_lop.SelectedValue _
                                 & " AND a.ID_SV IN (SELECT ID_SV FROM svDanhSach WHERE ID_lop IN (SELECT ID_lop FROM svLop WHERE ID_chuyen_nganh in (SELECT ID_chuyen_nganh FROM svChuyenNganh WHERE ID_nganh=" & cmbID_nganh.SelectedValue & " " & TxtLop.Text & "))))"

@@ -146,7 +146,7 @@ Public MustInherit Class UITest
 
     ''' <summary>The values of a grid column, in grid order.</summary>
     Protected Shared Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
-        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(name).Value)).ToList()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(name).Value)).ToList()
     End Function
 
     ''' <summary>Makes a row the grid's current one, as a click on it does.</summary>
