@@ -27,6 +27,6 @@ Public Class CSharpScreenTests
                  frm.cmdSave.PerformClick()
              End Sub)
         Dim id As Object = Scalar("SELECT ID_Khoi FROM svKhoi WHERE Khoi = 'B'")
-        Assert.Equal({"1", "7"}, UDB.SelectTable("SELECT UserID FROM htUsersAccessKhoi WHERE ID_Khoi = @p0 AND ID_khoa = 0 AND Khoa_hoc = 0 AND ID_nganh = 0 AND ID_chuyen_nganh = 0 ORDER BY UserID", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Assert.Equal({"1", "7"}, Rows("SELECT UserID FROM htUsersAccessKhoi WHERE ID_Khoi = @p0 AND ID_khoa = 0 AND Khoa_hoc = 0 AND ID_nganh = 0 AND ID_chuyen_nganh = 0 ORDER BY UserID", id))
     End Sub
 End Class

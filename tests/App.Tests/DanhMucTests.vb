@@ -11,10 +11,6 @@ Public Class DanhMucTests
                      INSERT INTO t (ma, so) VALUES ('A', 1), ('A', 2), ('B', 1)")
     End Sub
 
-    Private Shared Function Rows(ByVal sql As String) As String()
-        Return UDB.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
-    End Function
-
     <Fact>
     Public Sub Pairs_with_an_empty_field_name_are_skipped_and_values_take_the_columns_type()
         cls.CatalogueInsert("t", "ma", "C", "", "", "so", "12", "co", "True", "ten", Nothing)

@@ -7,16 +7,6 @@ Public Class GradeComponentTests
                      INSERT INTO svThanhPhanMon (STT, Ky_hieu, Ten_thanh_phan, Ty_le, Ty_le_nhom, Nhom_thanh_phan, Chon_mac_dinh) VALUES (1, 'CC', 'Chuyên cần', 10, 0, 1, true), (2, 'GK', 'Giữa kỳ', 30, 0, 1, false)")
     End Sub
 
-    Private Shared Function Rows(ByVal sql As String) As String()
-        Return UDB.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
-    End Function
-
-    Private Shared Sub SelectWhere(ByVal grid As DataGridView, ByVal match As Func(Of DataRowView, Boolean))
-        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) match(CType(r.DataBoundItem, DataRowView)))
-        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub ThanhPhanMon_takes_only_numbers_in_the_number_boxes()
         OnUI(Sub()
@@ -57,7 +47,7 @@ Public Class GradeComponentTests
                  Assert.Equal(2, frm.grdThanhPhanMon.Rows.Count)
                  Assert.Equal("2", frm.lblSo_thanh_phan.Text)
                  frm.ActiveControl = frm.cmbID_he1
-                 frm.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {New KeyEventArgs(Keys.Delete)})
+                 Invoke(frm, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                  Assert.Equal(-1, frm.cmbID_he1.SelectedIndex)
                  Assert.Equal(3, frm.grdThanhPhanMon.Rows.Count)
              End Sub)
@@ -121,7 +111,7 @@ Public Class GradeComponentTests
     Public Sub KhoaHoc_offers_the_first_systems_document_types_and_the_cohorts_and_adds_a_triple_once()
         OnUI(Sub()
                  Dim frm = OpenKhoaHoc()
-                 Dim types = UDB.SelectTable("SELECT Ten_giay_to FROM svLoaiGiayTo WHERE ID_he = @p0 ORDER BY 1", frm.cmbID_he.SelectedValue).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString())
+                 Dim types = Rows("SELECT Ten_giay_to FROM svLoaiGiayTo WHERE ID_he = @p0 ORDER BY 1", frm.cmbID_he.SelectedValue)
                  Assert.NotEmpty(types)
                  Assert.Equal(types, frm.cmbLoai_giay_to.Items.Cast(Of DataRowView)().Select(Function(r) r(1).ToString()).OrderBy(Function(t) t))
                  frm.cmbID_he.SelectedValue = 1

@@ -76,7 +76,7 @@ Public Class GradeScaleTests
                  Click(frm, "cmdDelete")
              End Sub)
         Assert.Contains("Danh mục đã sử dụng, bạn không thể xóa !", Messages)
-        Assert.Equal({"XS", "K"}, UDB.SelectTable("SELECT Ma_xep_hang FROM " & table & " ORDER BY ID_xep_hang").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Assert.Equal({"XS", "K"}, Rows("SELECT Ma_xep_hang FROM " & table & " ORDER BY ID_xep_hang"))
     End Sub
 
     <Fact>
@@ -113,7 +113,7 @@ Public Class GradeScaleTests
                  Dim frm = Open(Of frmDMLoaiRenLuyen)("Danh mục loại rèn luyện")
                  Dim refused = Function(c As Char)
                                    Dim e As New KeyPressEventArgs(c)
-                                   GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.txtOther, {e})
+                                   Invoke(frm.txtOther, "OnKeyPress", e)
                                    Return e.Handled
                                End Function
                  Assert.Equal({False, False, True, True}, {"5"c, "-"c, "a"c, "."c}.Select(refused))

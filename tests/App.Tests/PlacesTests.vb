@@ -8,15 +8,6 @@ Public Class PlacesTests
                      INSERT INTO svXa (ID_xa, Ten_xa, ID_huyen) VALUES ('00001', 'Phúc Xá', '001'), ('00037', 'Phúc Tân', '002'), ('26734', 'Bến Nghé', '760')")
     End Sub
 
-    Private Shared Function Texts(ByVal cbo As ComboBox) As String()
-        Return cbo.Items.Cast(Of DataRowView)().Select(Function(r) r(1).ToString()).ToArray()
-    End Function
-
-    Private Shared Sub Invoke(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
-        control.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {args})
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub Huyen_filters_by_province_and_Delete_clears_the_filter()
         OnUI(Sub()
@@ -147,7 +138,7 @@ Public Class PlacesTests
                                           End Sub)
                  Invoke(frm.cmbParentsID, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
              End Sub)
-        Assert.Equal({"01,Hà Nội", "80,TP HCM"}, UDB.SelectTable("SELECT * FROM svTinh ORDER BY ID_tinh").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)))
+        Assert.Equal({"01,Hà Nội", "80,TP HCM"}, Rows("SELECT * FROM svTinh ORDER BY ID_tinh"))
         Assert.Equal("80", Scalar("SELECT ID_tinh FROM svHuyen WHERE ID_huyen = '760'"))
     End Sub
 End Class

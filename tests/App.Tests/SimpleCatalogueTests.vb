@@ -27,7 +27,7 @@ Public Class SimpleCatalogueTests
         OnUI(Sub()
                  Dim frm = Open(Of frmDMLoaiQuyetDinh)("Danh mục loại quyết định")
                  frm.radThoi_hoc.Checked = True
-                 GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.DataGridViewDM, {New DataGridViewCellEventArgs(1, 0)})
+                 Invoke(frm.DataGridViewDM, "OnCellClick", New DataGridViewCellEventArgs(1, 0))
                  Assert.True(frm.radHoc_tiep.Checked)
                  Assert.Equal("HT", frm.txtMa_QD.Text)
              End Sub)

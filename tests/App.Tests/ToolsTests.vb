@@ -14,14 +14,6 @@ Public Class ToolsTests
                      INSERT INTO svDanhSach (ID_sv, ID_lop, Mat_khau) VALUES (1, 1, 'a'), (2, 1, 'b'), (3, 2, 'c')")
     End Sub
 
-    Private Shared Function Rows(ByVal sql As String) As String()
-        Return UDB.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
-    End Function
-
-    Private Shared Function Texts(ByVal cbo As ComboBox) As String()
-        Return cbo.Items.Cast(Of DataRowView)().Select(Function(r) r(1).ToString()).ToArray()
-    End Function
-
     Private Shared Sub Tick(ByVal frm As Form, ByVal box As String)
         CType(Item(frm, box), CheckBox).Checked = True
         Application.DoEvents()

@@ -2,11 +2,6 @@
 Public Class TrainingStructureTests
     Inherits UITest
 
-    Private Shared Sub Invoke(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
-        control.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {args})
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub HeDaoTao_takes_only_a_regulation_that_is_a_number_above_0()
         OnUI(Sub()
@@ -34,7 +29,7 @@ Public Class TrainingStructureTests
                  frm.cmdSave.PerformClick()
              End Sub)
         Dim id As Object = Scalar("SELECT ID_he FROM svHe WHERE Ma_he = 'VLVH'")
-        Assert.Equal({"1", "7"}, UDB.SelectTable("SELECT UserID FROM htUsersAccessHe WHERE ID_he = @p0 AND ID_khoa = 0 AND Khoa_hoc = 0 AND ID_nganh = 0 AND ID_chuyen_nganh = 0 ORDER BY UserID", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Assert.Equal({"1", "7"}, Rows("SELECT UserID FROM htUsersAccessHe WHERE ID_he = @p0 AND ID_khoa = 0 AND Khoa_hoc = 0 AND ID_nganh = 0 AND ID_chuyen_nganh = 0 ORDER BY UserID", id))
     End Sub
 
     Private Sub EditRegulation(ByVal code As String)
@@ -54,7 +49,7 @@ Public Class TrainingStructureTests
         EditRegulation("CQ")
         Assert.Equal(81, Scalar("SELECT Quy_che FROM svHe WHERE Ma_he = 'CQ'"))
         Assert.Equal({"A,43,1,u43,True", "A,81,1,u43,True", "B,81,3,u81,False"},
-                     UDB.SelectTable("SELECT * FROM svThamSoQuyChe ORDER BY Ma_tham_so, Quy_che").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)))
+                     Rows("SELECT * FROM svThamSoQuyChe ORDER BY Ma_tham_so, Quy_che"))
     End Sub
 
     <Fact>
@@ -143,18 +138,12 @@ Public Class ChungChiChuyenNganhTests
     End Sub
 
     Private Shared Function Pairs() As String()
-        Return UDB.SelectTable("SELECT ID_chuyen_nganh || '-' || ID_chung_chi FROM svLoaiChungChiChuyenNganh ORDER BY 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()).ToArray()
+        Return Rows("SELECT ID_chuyen_nganh || '-' || ID_chung_chi FROM svLoaiChungChiChuyenNganh ORDER BY 1")
     End Function
 
     Private Function OpenScreen() As frmDMChungChiChuyenNganh
         Return Open(Of frmDMChungChiChuyenNganh)("Danh mục chuyên ngành của chứng chỉ")
     End Function
-
-    Private Shared Sub SelectPair(ByVal frm As frmDMChungChiChuyenNganh, ByVal major As Integer, ByVal certificate As Integer)
-        Dim row As DataGridViewRow = frm.DataGridViewDM.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("ID_chuyen_nganh").Value) = major AndAlso CInt(r.Cells("ID_chung_chi").Value) = certificate)
-        frm.DataGridViewDM.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        Application.DoEvents()
-    End Sub
 
     <Fact>
     Public Sub Adds_a_pair_chosen_in_the_combos_and_lists_it()
@@ -187,7 +176,7 @@ Public Class ChungChiChuyenNganhTests
         UDB.Execute("INSERT INTO svLoaiChungChiChuyenNganh VALUES (1, 1), (1, 2), (2, 1)")
         OnUI(Sub()
                  Dim frm = OpenScreen()
-                 SelectPair(frm, 1, 2)
+                 SelectWhere(frm.DataGridViewDM, Function(r) CInt(r("ID_chuyen_nganh")) = 1 AndAlso CInt(r("ID_chung_chi")) = 2)
                  frm.cmdDelete.PerformClick()
              End Sub)
         Assert.Equal({"1-1", "2-1"}, Pairs())
@@ -198,7 +187,7 @@ Public Class ChungChiChuyenNganhTests
         UDB.Execute("INSERT INTO svLoaiChungChiChuyenNganh VALUES (1, 1), (1, 2)")
         OnUI(Sub()
                  Dim frm = OpenScreen()
-                 SelectPair(frm, 1, 1)
+                 SelectWhere(frm.DataGridViewDM, Function(r) CInt(r("ID_chuyen_nganh")) = 1 AndAlso CInt(r("ID_chung_chi")) = 1)
                  frm.cmdEdit.PerformClick()
                  Fill(frm, "cmbID_chung_chi", 3)
                  frm.cmdSave.PerformClick()

@@ -149,12 +149,36 @@ Public MustInherit Class UITest
         Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(name).Value)).ToList()
     End Function
 
-    ''' <summary>Makes a row the grid's current one, as a click on it does.</summary>
+    ''' <summary>Makes the first row whose cell in the column holds the value the grid's current one, as a click on it does.</summary>
     Protected Shared Sub SelectRow(ByVal grid As DataGridView, ByVal column As String, ByVal value As String)
-        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(column).Value) = value)
-        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        MakeCurrent(grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(column).Value) = value))
+    End Sub
+
+    ''' <summary>Makes the first row whose data matches the grid's current one.</summary>
+    Protected Shared Sub SelectWhere(ByVal grid As DataGridView, ByVal match As Func(Of DataRowView, Boolean))
+        MakeCurrent(grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) match(CType(r.DataBoundItem, DataRowView))))
+    End Sub
+
+    Private Shared Sub MakeCurrent(ByVal row As DataGridViewRow)
+        row.DataGridView.CurrentCell = row.Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
         Application.DoEvents()
     End Sub
+
+    ''' <summary>Raises a control's event through its protected On... method, as the user's mouse or keys would.</summary>
+    Protected Shared Sub Invoke(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {args})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The rows of a query, each as its values joined by commas.</summary>
+    Protected Shared Function Rows(ByVal sql As String, ByVal ParamArray values() As Object) As String()
+        Return UDB.SelectTable(sql, values).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
+    End Function
+
+    ''' <summary>The texts a bound combo offers.</summary>
+    Protected Shared Function Texts(ByVal cbo As ComboBox) As String()
+        Return cbo.Items.Cast(Of DataRowView)().Select(Function(r) r(1).ToString()).ToArray()
+    End Function
 
     Protected Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Dim dt As DataTable = UDB.SelectTable(sql, values)
