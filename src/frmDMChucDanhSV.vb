@@ -220,7 +220,8 @@ Public Class frmDMChucDanhSV
     ''' the "no record selected" prompt early.
     ''' </summary>
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
-        If Not loaded Then Exit Sub
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
     Private Sub DataGridViewDM_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewDM.CellContentClick

@@ -308,8 +308,8 @@ Public Class frmDMChungChiChuyenNganh
     End Sub
 
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
-        If Not loaded Then Exit Sub
-        ' On an empty grid CurrentRow is Nothing, so this shows the "no record selected" message.
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 End Class

@@ -312,7 +312,8 @@ Public Class frmDMChuongTrinhDTKienThuc
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' The grid raises SelectionChanged while it is first bound during load. Until loaded is
         ' set, those events must not copy row values or show the no-selection message.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 #End Region

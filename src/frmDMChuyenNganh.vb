@@ -329,7 +329,8 @@ Public Class frmDMChuyenNganh
     End Sub
 
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
-        If Not loaded Then Return
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Return
         ' The grid is disabled while adding or editing, so this cannot overwrite fields mid-entry.
         CheckSelectedGridView()
     End Sub

@@ -258,7 +258,8 @@ Public Class frmDMCoSoDaoTao
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Binding the grid during Load can raise SelectionChanged. This guard stops that from
         ' filling the fields or showing the no-selection message before loading finishes.
-        If (loaded = False) Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If (loaded = False) OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         Call CheckSelectedGridView()
     End Sub
 

@@ -226,7 +226,8 @@ Public Class frmDMDanToc
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Binding the grid during load raises SelectionChanged before the form is ready; this
         ' guard ignores those events until frmDM_Load finishes.
-        If loaded = False Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If loaded = False OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 #End Region

@@ -484,7 +484,8 @@ Public Class frmDMDiemQuyDoi
 #End Region
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' This skips selection events raised while the grid is bound during load.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 

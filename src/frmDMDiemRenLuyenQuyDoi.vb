@@ -324,7 +324,8 @@ Public Class frmDMDiemRenLuyenQuyDoi
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Binding in the load handler raises SelectionChanged before the form is ready. This guard
         ' stops those early events from reading rows or showing the no-selection message.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 End Class

@@ -407,7 +407,8 @@ Public Class frmDMHeDaoTao
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' SelectionChanged fires while the grid is first bound during Load. Without this guard, an
         ' empty grid would show the no-selection message.
-        If Not loaded Then Return
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Return
         CheckSelectedGridView()
     End Sub
 #End Region

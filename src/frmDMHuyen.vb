@@ -521,7 +521,8 @@ Public Class frmDMHuyen
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
-        If Not loaded Then Exit Sub
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
 
         ' While browsing, the boxes follow the current grid row.
         CheckSelectedGridView()

@@ -290,7 +290,8 @@ Public Class frmDMKhoa
         ' Binding the grid during Load raises SelectionChanged. Since loaded is set only at the
         ' end of a successful Load, selection handling starts only then, and never starts if Load
         ' failed.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
 
 

@@ -419,7 +419,8 @@ Public Class frmDMLoaiChungChi
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' CheckSelectedGridView only runs once Load has finished, because binding the grid during
         ' setup already raises SelectionChanged.
-        If loaded Then
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If loaded AndAlso DataGridViewDM.CurrentRow IsNot Nothing Then
             CheckSelectedGridView()
         End If
     End Sub

@@ -362,7 +362,8 @@ Public Class frmDMLoaiDichVu
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Binding the grid during Load raises SelectionChanged. Those calls are skipped until Load
         ' has finished and set loaded.
-        If Not loaded Then
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then
             Exit Sub
         End If
         CheckSelectedGridView()

@@ -397,7 +397,8 @@ Public Class frmDMLoaiGiayTo
     ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' SelectionChanged fires while the grid is first bound during Load. Rows are read only
         ' after setup has finished.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
     Private Sub cmbID_he_SelectedIndexChanged(ByVal sender As System.Object, _

@@ -315,7 +315,8 @@ Public Class frmDMLoaiQuyetDinh
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.CellClick
         ' This also runs on every cell click. It is skipped until Load has finished, and if Load
         ' throws, loaded stays False and clicks never fill the form.
-        If Not loaded Then Exit Sub
+        ' No current row (a click on the header of an empty grid) is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 

@@ -395,7 +395,8 @@ Public Class frmDMLoaiRenLuyen
     ''' until loading ends.
     ''' </summary>
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.CurrentCellChanged
-        If loaded = False Then Exit Sub
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If loaded = False OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
 
         CheckSelectedGridView()
     End Sub

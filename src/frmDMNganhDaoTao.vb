@@ -294,7 +294,8 @@ Public Class frmDMNganhDaoTao
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Selection changes raised while the form is still loading are ignored. After loading,
         ' each change copies the current row into the fields and the edit boxes.
-        If loaded Then
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If loaded AndAlso DataGridViewDM.CurrentRow IsNot Nothing Then
             CheckSelectedGridView()
         End If
     End Sub

@@ -242,7 +242,8 @@ Public Class frmDMNoiThucTap
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Setting DataSource during Load raises SelectionChanged before the form is ready. Without
         ' this guard, loading would run the selection check early.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 

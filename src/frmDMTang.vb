@@ -235,7 +235,8 @@ Public Class frmDMTang
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' SelectionChanged also fires while Load binds the grid. Until loading ends, this guard
         ' keeps the handler from reading rows or showing the no-selection message.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 

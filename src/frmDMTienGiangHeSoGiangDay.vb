@@ -453,7 +453,8 @@ Public Class frmDMTienGiangHeSoGiangDay
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' Setting DataSource during Load raises SelectionChanged. Skipping it until Load completes
         ' avoids reading rows, or showing the no-selection message, before the form is ready.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 End Class

@@ -337,7 +337,8 @@ Public Class frmDMXa
     End Sub
 
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
-        If Not loaded Then Exit Sub
+        ' Skipped until Load has finished, and while no row is current (rebinding raises it then).
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 End Class

@@ -393,7 +393,8 @@ Public Class frmDMXepHangTotNghiep
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' The grid raises SelectionChanged while it is being bound during load; reading rows
         ' before then is skipped.
-        If loaded = False Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If loaded = False OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
     End Sub
 

@@ -350,7 +350,8 @@ Public Class frmDMXepLoaiHocTap
     Private Sub DataGridViewDM_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewDM.SelectionChanged
         ' SelectionChanged fires while the grid is being bound during load. Reading rows before
         ' then is skipped.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
         CheckSelectedGridView()
 
 

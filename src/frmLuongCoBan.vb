@@ -357,7 +357,8 @@ Public Class frmLuongCoBan
 
         ' SelectionChanged also fires while the data source is first bound in Load, so selection
         ' handling waits until loaded is set.
-        If Not loaded Then Exit Sub
+        ' Rebinding later raises it while no row is current; that is skipped as well.
+        If Not loaded OrElse DataGridViewDM.CurrentRow Is Nothing Then Exit Sub
 
         CheckSelectedGridView()
     End Sub

@@ -333,7 +333,8 @@ namespace GarviLin.Catalogue
 		{
 			// SelectionChanged fires while the grid is being bound during Load; until loaded is
 			// set, ignore it so CheckSelectedGridView does not show its no-selection message.
-			if (!(loaded))
+			// Rebinding later raises it while no row is current; that is skipped as well.
+			if (!(loaded) || DataGridViewDM.CurrentRow == null)
 				return;
 
 			CheckSelectedGridView();

@@ -450,7 +450,8 @@ namespace GarviLin.Catalogue
         {
             // Selection changes raised before Load completes are ignored, which keeps the
             // empty-grid message from appearing while the form is being built.
-            if (!loaded)
+            // Rebinding later raises it while no row is current; that is skipped as well.
+            if (!loaded || DataGridViewDM.CurrentRow == null)
             {
 
             }

@@ -323,7 +323,8 @@ namespace GarviLin.Catalogue
 		{
 			// Binding the data source raises SelectionChanged during load. Without this guard, an
 			// empty grid would pop the "no record selected" message before the form is shown.
-			if (!loaded)
+			// Rebinding later raises it while no row is current; that is skipped as well.
+			if (!loaded || DataGridViewDM.CurrentRow == null)
 			{
 				return;
 			}

@@ -277,7 +277,7 @@ Public Class CatalogueTests
     End Sub
 
     <Theory, MemberData(NameOf(Names))>
-    Public Sub Edit_saves_the_selected_row_then_a_new_code(ByVal menu As String)
+    Public Sub Edit_saves_the_selected_row_shows_it_with_no_message_then_a_new_code(ByVal menu As String)
         Dim s As Screen = Screens(menu)
         UDB.Execute(s.Setup)
         UDB.Execute(s.Seed)
@@ -288,6 +288,8 @@ Public Class CatalogueTests
                  Fill(frm, s.Edit)
                  Click(frm, "cmdSave")
                  Assert.Equal(1L, Count(s, s.Existing, s.Edited))
+                 Assert.DoesNotContain("Bạn chưa chọn bản ghi nào !", Messages)
+                 Assert.Equal(s.Existing, CType(Item(frm, s.CodeBox), Control).Text)
                  If Not s.CodeEditable Then Return
                  SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
                  Click(frm, "cmdEdit")
