@@ -60,6 +60,7 @@ Namespace GarviLin.Catalogue
             AddItem(danhMuc, "Danh mục giấy tờ yêu cầu theo khóa học", 33, Function() New frmDMLoaiGiayToKhoaHoc)
             AddItem(danhMuc, "Danh mục hệ số tiền giảng theo sĩ số", 34, Function() New frmDMTienGiangHeSoGiangDay)
             AddItem(danhMuc, "Danh mục hệ số tiền giảng theo tiết", 35, Function() New frmDMTienGiangHeSoTiet)
+            AddItem(danhMuc, "Danh mục tỉnh", 39, Function() New frmDMTinh)
             menu.Items.Add(danhMuc)
             Dim congCu As New ToolStripMenuItem("Công cụ")
             AddItem(congCu, "Môn sinh viên không học", 36, Function() New frmTool)

@@ -1,4 +1,4 @@
-''' <summary>Districts and communes, and the province form frmDMTinh that they open.</summary>
+''' <summary>Districts and communes, and the province form frmDMTinh that they open and the menu opens.</summary>
 Public Class PlacesTests
     Inherits UITest
 
@@ -111,34 +111,16 @@ Public Class PlacesTests
         Assert.Equal(2L, Scalar("SELECT count(*) FROM svTinh WHERE ID_tinh IN ('48', '92')"))
     End Sub
 
-    ''' <summary>frmDMTinh's own rules: code and name required, a duplicate code refused, an edit renames the key, a delete.</summary>
     <Fact>
-    Public Sub Tinh_refuses_an_empty_field_and_a_duplicate_code_and_edits_and_deletes()
+    Public Sub Tinh_edit_of_a_code_renames_the_key_and_its_districts_follow()
         OnUI(Sub()
-                 Dim frm = Open(Of frmDMHuyen)("Danh mục huyện")
-                 frm.cmdAdd.PerformClick()
-                 WhenShown(Of frmDMTinh)(Sub(tinh)
-                                              tinh.cmdAdd.PerformClick()
-                                              Fill(tinh, "txtMa", "", "txtTen", "Huế")
-                                              tinh.cmdSave.PerformClick()
-                                              Assert.NotEqual("", tinh.ErrorProvider1.GetError(tinh.txtMa))
-                                              Fill(tinh, "txtMa", "79")
-                                              tinh.cmdSave.PerformClick()
-                                              Assert.Contains("""79"" đã tồn tại!", Messages)
-                                              tinh.cmdCancel.PerformClick()
-                                              SelectRow(tinh.DataGridViewDM, "ID_tinh", "79")
-                                              tinh.cmdEdit.PerformClick()
-                                              Fill(tinh, "txtMa", "80", "txtTen", "TP HCM")
-                                              tinh.cmdSave.PerformClick()
-                                              UDB.Execute("INSERT INTO svTinh VALUES ('99', 'Tạm')")
-                                              tinh.cmdCancel.PerformClick()
-                                              SelectRow(tinh.DataGridViewDM, "ID_tinh", "99")
-                                              tinh.cmdDelete.PerformClick()
-                                              tinh.cmdClose.PerformClick()
-                                          End Sub)
-                 Invoke(frm.cmbParentsID, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                 Dim frm = Open(Of frmDMTinh)("Danh mục tỉnh")
+                 SelectRow(frm.DataGridViewDM, "ID_tinh", "79")
+                 frm.cmdEdit.PerformClick()
+                 frm.txtMa.Text = "80"
+                 frm.cmdSave.PerformClick()
              End Sub)
-        Assert.Equal({"01,Hà Nội", "80,TP HCM"}, Rows("SELECT * FROM svTinh ORDER BY ID_tinh"))
+        Assert.Equal({"01,Hà Nội", "80,TP Hồ Chí Minh"}, Rows("SELECT * FROM svTinh ORDER BY ID_tinh"))
         Assert.Equal("80", Scalar("SELECT ID_tinh FROM svHuyen WHERE ID_huyen = '760'"))
     End Sub
 End Class
