@@ -31,7 +31,7 @@ Public Class frmDMChungChiChuyenNganh
     Dim CurrentID As String = ""
     Dim Index As Integer = -1
     Dim ValueID1 As Integer = 0
-    Dim ValueID2 As String = ""
+    Dim ValueID2 As Integer = 0
     '*****
 
     Private Sub FormatDataGridView()

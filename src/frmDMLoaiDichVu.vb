@@ -343,7 +343,6 @@ Public Class frmDMLoaiDichVu
                     edit = False
                 End If
             End If
-            edit = False
         Catch ex As Exception
 
         End Try

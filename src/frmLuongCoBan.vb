@@ -192,6 +192,9 @@ Public Class frmLuongCoBan
             ValueHieuLuc = rSelectedRow.Cells(FieldHieuLuc).Value
 
             SetValueFromUI()
+            ' Each picker is ticked only where the row has that date, so Save sends what it holds.
+            dtpTu_ngay.Checked = rSelectedRow.Cells(FieldTuNgay).Value.ToString <> ""
+            dtpDen_ngay.Checked = rSelectedRow.Cells(FieldDenNgay).Value.ToString <> ""
             Return True
         Else
             Thongbao("Bạn chưa chọn bản ghi nào !", vbOKOnly, "Thông báo", ContentAlignment.MiddleCenter)

@@ -162,7 +162,7 @@ Public Class frmTool2
                 dtrDAdk("Ghi_chu") = ghi_chu
                 dt.Rows.Add(dtrDAdk)
             End If
-            ProgressBar1.Value = i
+            ProgressBar1.Value = i + 1
         Next
         DataGridView2.DataSource = dt.DefaultView
     End Sub

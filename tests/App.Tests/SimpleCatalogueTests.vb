@@ -22,6 +22,22 @@ Public Class SimpleCatalogueTests
     End Sub
 
     <Fact>
+    Public Sub LoaiDichVu_edit_refused_as_a_duplicate_saves_once_the_code_is_corrected()
+        UDB.Execute("INSERT INTO svLoaiDichVu (Ma_loai_dich_vu, Ten_loai_dich_vu) VALUES ('A', 'Cấp bảng điểm'), ('B', 'Xác nhận')")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMLoaiDichVu)("Danh mục loại dịch vụ")
+                 SelectRow(frm.DataGridViewDM, "Ma_loai_dich_vu", "A")
+                 frm.cmdEdit.PerformClick()
+                 frm.txtMa.Text = "B"
+                 frm.cmdSave.PerformClick()
+                 frm.txtMa.Text = "C"
+                 frm.cmdSave.PerformClick()
+                 Assert.True(frm.cmdAdd.Visible)
+             End Sub)
+        Assert.Equal({"B,Xác nhận", "C,Cấp bảng điểm"}, Rows("SELECT Ma_loai_dich_vu, Ten_loai_dich_vu FROM svLoaiDichVu ORDER BY 1"))
+    End Sub
+
+    <Fact>
     Public Sub LoaiQuyetDinh_shows_the_kind_of_the_clicked_row()
         UDB.Execute("INSERT INTO svLoaiQuyetDinh (Ma_QD, Ten_loai_QD, Hoc_tiep) VALUES ('HT', 'Học tiếp', true)")
         OnUI(Sub()
@@ -43,5 +59,24 @@ Public Class SimpleCatalogueTests
                  Assert.NotEmpty(Messages)
              End Sub)
         Assert.Equal(0L, Scalar("SELECT count(*) FROM hrLuongCoBan"))
+    End Sub
+
+    <Fact>
+    Public Sub LuongCoBan_edit_keeps_a_rows_end_date_and_its_lack()
+        UDB.Execute("INSERT INTO hrLuongCoBan VALUES (1000000, '2025-01-01', '2025-12-31', true), (1200000, '2026-01-01', NULL, true)")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmLuongCoBan)("Danh mục lương cơ bản")
+                 frm.cmdAdd.PerformClick()
+                 frm.txtLuongCoBan.Text = "1500000"
+                 frm.dtpDen_ngay.Checked = False
+                 frm.cmdSave.PerformClick()
+                 For Each amount As String In {"1000000", "1200000"}
+                     SelectRow(frm.DataGridViewDM, "Luong_co_ban", amount)
+                     frm.cmdEdit.PerformClick()
+                     frm.chkHieuLuc.Checked = False
+                     frm.cmdSave.PerformClick()
+                 Next
+             End Sub)
+        Assert.Equal({"1000000 2025-12-31 false", "1200000 - false", "1500000 - false"}, Rows("SELECT Luong_co_ban || ' ' || coalesce(Den_ngay::date::text, '-') || ' ' || Active FROM hrLuongCoBan ORDER BY 1"))
     End Sub
 End Class

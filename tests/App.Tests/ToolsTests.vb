@@ -124,7 +124,7 @@ Public Class ToolsTests
                  frm.btnGan.PerformClick()
                  Assert.Equal({"SV1"}, Column(frm.DataGridView2, "Ma_sv1"))
                  Assert.Equal({"Toán(1),Lý(2),"}, Column(frm.DataGridView2, "Ghi_chu"))
-                 Assert.Equal(1, frm.ProgressBar1.Value)
+                 Assert.Equal(2, frm.ProgressBar1.Value)
              End Sub)
     End Sub
 End Class

@@ -183,15 +183,16 @@ Public Class ChungChiChuyenNganhTests
     End Sub
 
     <Fact>
-    Public Sub Edit_changes_the_selected_pair_only()
+    Public Sub Edit_of_the_major_alone_changes_the_selected_pair_only()
         UDB.Execute("INSERT INTO svLoaiChungChiChuyenNganh VALUES (1, 1), (1, 2)")
         OnUI(Sub()
                  Dim frm = OpenScreen()
                  SelectWhere(frm.DataGridViewDM, Function(r) CInt(r("ID_chuyen_nganh")) = 1 AndAlso CInt(r("ID_chung_chi")) = 1)
                  frm.cmdEdit.PerformClick()
-                 Fill(frm, "cmbID_chung_chi", 3)
+                 Assert.Equal("TOEIC", frm.cmbID_chung_chi.Text)
+                 Fill(frm, "cmbChuyen_nganh", 2)
                  frm.cmdSave.PerformClick()
              End Sub)
-        Assert.Equal({"1-2", "1-3"}, Pairs())
+        Assert.Equal({"1-2", "2-1"}, Pairs())
     End Sub
 End Class
