@@ -189,8 +189,9 @@ namespace GarviLin.Catalogue
 				VisibleCmd(true);
 				loaded = true;
 			}
-			catch (Exception)
+			catch (Exception ex)
 			{
+				mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
 			}
 		}
 
@@ -301,8 +302,9 @@ namespace GarviLin.Catalogue
 					}
 				}
 			}
-			catch (Exception)
+			catch (Exception ex)
 			{
+				mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
 			}
 		}
 
