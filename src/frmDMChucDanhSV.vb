@@ -134,6 +134,7 @@ Public Class frmDMChucDanhSV
             VisibleCmd(True)
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub frmDM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -203,6 +204,7 @@ Public Class frmDMChucDanhSV
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -225,6 +225,7 @@ Public Class frmDMChungChiChuyenNganh
             ' does not copy half-loaded rows into the combos.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -291,6 +292,7 @@ Public Class frmDMChungChiChuyenNganh
                 edit = False
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -183,6 +183,7 @@ Public Class frmDMChuongTrinhDTKienThuc
             ' and filled.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -285,6 +286,7 @@ Public Class frmDMChuongTrinhDTKienThuc
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -211,6 +211,7 @@ Public Class frmDMChuyenNganh
             ' selection, double-click and field copying stay inert.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub frmDM_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
@@ -294,6 +295,7 @@ Public Class frmDMChuyenNganh
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

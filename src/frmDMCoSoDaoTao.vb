@@ -147,6 +147,7 @@ Public Class frmDMCoSoDaoTao
             Call VisibleCmd(True)
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
 
@@ -240,6 +241,7 @@ Public Class frmDMCoSoDaoTao
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
 

@@ -353,6 +353,7 @@ Public Class frmDMDiemQuyDoi
             ReloadDataGridView()
             VisibleCmd(True)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub frmDM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -465,6 +466,7 @@ Public Class frmDMDiemQuyDoi
             ReloadDataGridView()
             cmbID_he_loc_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -217,6 +217,7 @@ Public Class frmDMDiemRenLuyenQuyDoi
 
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -305,6 +306,7 @@ Public Class frmDMDiemRenLuyenQuyDoi
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -192,6 +192,7 @@ Public Class frmDMHinhThucThi
             ' Set last, after the first bind, for the reason given on the field.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -320,6 +321,7 @@ Public Class frmDMHinhThucThi
                 Exit Sub
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

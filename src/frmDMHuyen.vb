@@ -308,6 +308,7 @@ Public Class frmDMHuyen
             ' filled do not copy grid values into the boxes.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -464,6 +465,7 @@ Public Class frmDMHuyen
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -310,6 +310,7 @@ Public Class frmDMLoaiChungChi
             ' This is set last so that every selection event raised during setup is ignored.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -403,6 +404,7 @@ Public Class frmDMLoaiChungChi
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

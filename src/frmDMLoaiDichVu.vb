@@ -232,6 +232,7 @@ Public Class frmDMLoaiDichVu
             VisibleCmd(True)
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -344,6 +345,7 @@ Public Class frmDMLoaiDichVu
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -251,6 +251,7 @@ Public Class frmDMLoaiGiayTo
             ' Set last so that selection events raised during setup are ignored.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub FillComboBox()
@@ -381,6 +382,7 @@ Public Class frmDMLoaiGiayTo
                 edit = False
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As System.Object, _

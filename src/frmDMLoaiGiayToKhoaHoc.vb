@@ -250,6 +250,7 @@ Public Class frmDMLoaiGiayToKhoaHoc
             VisibleCmd(True)
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -337,6 +338,7 @@ Public Class frmDMLoaiGiayToKhoaHoc
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -285,6 +285,7 @@ Public Class frmDMLoaiPhuCap
             ' changes never refresh the fields.
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -371,6 +372,7 @@ Public Class frmDMLoaiPhuCap
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

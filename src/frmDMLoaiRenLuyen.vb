@@ -269,6 +269,7 @@ Public Class frmDMLoaiRenLuyen
             loaded = True
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -168,6 +168,7 @@ Public Class frmDMNganhDaoTao
             VisibleCmd(True)
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -261,6 +262,7 @@ Public Class frmDMNganhDaoTao
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

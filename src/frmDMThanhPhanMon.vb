@@ -216,6 +216,7 @@ Public Class frmDMThanhPhanMon
             VisibleCmd(True)
             EnableTextBox(True)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub frmDMThanhPhanMon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

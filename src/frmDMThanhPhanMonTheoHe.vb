@@ -219,6 +219,7 @@ Public Class frmDMThanhPhanMonTheoHe
             VisibleCmd(True)  'Hien nut dieu khien
             EnableTextBox(True)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub frmDMThanhPhanMon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint

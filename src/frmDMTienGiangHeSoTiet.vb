@@ -301,6 +301,7 @@ Public Class frmDMTienGiangHeSoTiet
             loaded = True
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
         End Try
     End Sub
@@ -401,6 +402,7 @@ Public Class frmDMTienGiangHeSoTiet
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
         End Try
     End Sub

@@ -126,6 +126,7 @@ Public Class frmDMTinh
             ReloadDataGridView()
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

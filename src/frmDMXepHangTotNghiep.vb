@@ -286,6 +286,7 @@ Public Class frmDMXepHangTotNghiep
             ReloadDataGridView()
             VisibleCmd(True)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -377,6 +378,7 @@ Public Class frmDMXepHangTotNghiep
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -204,6 +204,7 @@ Public Class frmDMXepHangTotNghiepThangDiem10
             ReloadDataGridView()
             VisibleCmd(True)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -292,6 +293,7 @@ Public Class frmDMXepHangTotNghiepThangDiem10
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

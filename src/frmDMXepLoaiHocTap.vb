@@ -236,6 +236,7 @@ Public Class frmDMXepLoaiHocTap
             Me.VisibleCmd(True)
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -330,6 +331,7 @@ Public Class frmDMXepLoaiHocTap
 
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

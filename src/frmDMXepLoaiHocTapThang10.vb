@@ -262,6 +262,7 @@ Public Class frmDMXepLoaiHocTapThang10
             VisibleCmd(True)
             loaded = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -364,6 +365,7 @@ Public Class frmDMXepLoaiHocTapThang10
             End If
             cmbID_he_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

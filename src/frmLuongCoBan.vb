@@ -235,6 +235,7 @@ Public Class frmLuongCoBan
             loaded = True
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -11,6 +11,7 @@ Public Class frmTool
             mdlCommon.FillCombo(cmbID_dt, dt)
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -24,6 +24,7 @@ Public Class frmTool1
             dt1 = cls.CatalogueLoad(sqlstr1, "", "", "")
             FillCombo(cmbID_cn, dt1)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

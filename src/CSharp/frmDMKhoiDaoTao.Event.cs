@@ -286,6 +286,7 @@ namespace GarviLin.Catalogue
             }
             catch (Exception ex)
             {
+                mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
             }
         }
 
@@ -423,6 +424,7 @@ namespace GarviLin.Catalogue
             }
             catch (Exception ex)
             {
+                mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
             }
         }
 
