@@ -352,4 +352,52 @@ Public Class CatalogueTests
              End Sub)
         Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
     End Sub
+    ''' <summary>Lets the program's database take new connections or refuse them; the pooled ones are closed.</summary>
+    Private Shared Sub AcceptConnections(ByVal accept As Boolean)
+        Dim builder As New Npgsql.NpgsqlConnectionStringBuilder(Configuration.ConfigurationManager.ConnectionStrings("Catalogue").ConnectionString)
+        Dim database As String = builder.Database
+        builder.Database = "postgres"
+        Using cn As New Npgsql.NpgsqlConnection(builder.ConnectionString), cmd As New Npgsql.NpgsqlCommand("ALTER DATABASE " & database & " ALLOW_CONNECTIONS " & accept, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Npgsql.NpgsqlConnection.ClearAllPools()
+    End Sub
+
+    <Theory, MemberData(NameOf(Names))>
+    Public Sub Open_while_the_database_refuses_connections_tells_the_user(ByVal menu As String)
+        AcceptConnections(False)
+        Try
+            OnUI(Sub() Open(menu))
+        Finally
+            AcceptConnections(True)
+        End Try
+        Assert.Single(Messages)
+    End Sub
+
+    ''' <summary>The screens whose Save catches an error; those of provinces and grade components let it reach the program.</summary>
+    Public Shared Function NamesCatchingSaveErrors() As IEnumerable(Of Object())
+        Return Names().Where(Function(n) Not {"Danh mục tỉnh", "Danh mục thành phần môn"}.Contains(CStr(n(0))))
+    End Function
+
+    <Theory, MemberData(NameOf(NamesCatchingSaveErrors))>
+    Public Sub Save_while_the_database_refuses_connections_tells_the_user_and_saves_on_the_next_try(ByVal menu As String)
+        Dim s As Screen = Screens(menu)
+        UDB.Execute(s.Setup)
+        OnUI(Sub()
+                 Dim frm As Form = Open(menu)
+                 Click(frm, "cmdAdd")
+                 Fill(frm, s.NewRow)
+                 Fill(frm, s.CodeBox, s.NewCode)
+                 AcceptConnections(False)
+                 Try
+                     Click(frm, "cmdSave")
+                 Finally
+                     AcceptConnections(True)
+                 End Try
+                 Assert.NotEmpty(Messages)
+                 Click(frm, "cmdSave")
+             End Sub)
+        Assert.Equal(1L, Count(s, s.NewCode, s.Added))
+    End Sub
 End Class
