@@ -96,14 +96,14 @@ namespace GarviLin.Catalogue
 			// The code is limited to 5 characters here, even though the box accepts up to 20.
 			if (txtMa.Text.Length > 5)
 			{
-				ErrorProvider1.SetError(txtMa, "Mã quá dài, chỉ được nhập " + Conversions.ToString(5) + " ký tự!");
+				ErrorProvider1.SetError(txtMa, "Mã quá dài, chỉ được nhập 5 ký tự!");
 				txtMa.Focus();
 				ret = false;
 			}
 
 			if (txtTen.Text.Length > 50)
 			{
-				ErrorProvider1.SetError(txtTen, "Tên quá dài, chỉ được nhập " + Conversions.ToString(50) + " ký tự!");
+				ErrorProvider1.SetError(txtTen, "Tên quá dài, chỉ được nhập 50 ký tự!");
 				txtTen.Focus();
 				ret = false;
 			}
@@ -140,14 +140,14 @@ namespace GarviLin.Catalogue
 
 		private bool CheckSelectedGridView()
 		{
-			var campus = DataGridViewDM.CurrentRow;
-			if (campus != null)
+			var currentRow = DataGridViewDM.CurrentRow;
+			if (currentRow != null)
 			{
 				// Cells are looked up by column Name, so the Names set in FormatDataGridView must
 				// equal the field constants.
-				ValueID = Conversions.ToInteger(campus.Cells[FieldID].Value);
-				ValueMa = Conversions.ToString(campus.Cells[FieldMa].Value);
-				ValueTen = Conversions.ToString(campus.Cells[FieldTen].Value);
+				ValueID = Conversions.ToInteger(currentRow.Cells[FieldID].Value);
+				ValueMa = Conversions.ToString(currentRow.Cells[FieldMa].Value);
+				ValueTen = Conversions.ToString(currentRow.Cells[FieldTen].Value);
 				SetValueFromUI();
 				return true;
 			}
