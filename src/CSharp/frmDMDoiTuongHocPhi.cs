@@ -58,34 +58,30 @@ namespace GarviLin.Catalogue
 			DataGridViewDM.AllowUserToOrderColumns = false;
 			DataGridViewDM.AllowUserToAddRows = false;
 
-			DataGridViewTextBoxColumn Col_Ma;
+			DataGridViewTextBoxColumn Col_ID;
 
-			Col_Ma = new DataGridViewTextBoxColumn();
-			DataGridViewTextBoxColumn withEventField_Col_Ma = Col_Ma;
-			withEventField_Col_Ma.Name = FieldID;
-			withEventField_Col_Ma.DataPropertyName = FieldID;
-			withEventField_Col_Ma.HeaderText = "id";
-			withEventField_Col_Ma.Width = 10;
-			withEventField_Col_Ma.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
-			withEventField_Col_Ma.HeaderCell.Style.Alignment = DataGridViewContentAlignment.TopCenter;
+			Col_ID = new DataGridViewTextBoxColumn();
+			Col_ID.Name = FieldID;
+			Col_ID.DataPropertyName = FieldID;
+			Col_ID.HeaderText = "id";
+			Col_ID.Width = 10;
+			Col_ID.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
+			Col_ID.HeaderCell.Style.Alignment = DataGridViewContentAlignment.TopCenter;
 			// The id column is hidden but still bound, so CheckSelectedGridView can read the row's
 			// ID from it.
-			withEventField_Col_Ma.ReadOnly = false;
-			withEventField_Col_Ma.Visible = false;
-			withEventField_Col_Ma = null;
-			DataGridViewDM.Columns.Add(Col_Ma);
+			Col_ID.ReadOnly = false;
+			Col_ID.Visible = false;
+			DataGridViewDM.Columns.Add(Col_ID);
 
 			DataGridViewTextBoxColumn Col_Ten;
 			Col_Ten = new DataGridViewTextBoxColumn();
-			DataGridViewTextBoxColumn withEventField_Col_Ten = Col_Ten;
-			withEventField_Col_Ten.Name = FieldTen;
-			withEventField_Col_Ten.DataPropertyName = FieldTen;
-			withEventField_Col_Ten.HeaderText = HeadTen;
-			withEventField_Col_Ten.Width = 200;
-			withEventField_Col_Ten.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft;
-			withEventField_Col_Ten.HeaderCell.Style.Alignment = DataGridViewContentAlignment.TopCenter;
-			withEventField_Col_Ten.ReadOnly = false;
-			withEventField_Col_Ten = null;
+			Col_Ten.Name = FieldTen;
+			Col_Ten.DataPropertyName = FieldTen;
+			Col_Ten.HeaderText = HeadTen;
+			Col_Ten.Width = 200;
+			Col_Ten.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft;
+			Col_Ten.HeaderCell.Style.Alignment = DataGridViewContentAlignment.TopCenter;
+			Col_Ten.ReadOnly = false;
 			DataGridViewDM.Columns.Add(Col_Ten);
 
 		}
@@ -122,7 +118,7 @@ namespace GarviLin.Catalogue
 			// only guards text set another way.
 			if ((txtTen.Text.Length > 50))
 			{
-				ErrorProvider1.SetError(txtTen, "Tên quá dài, chỉ được nhập " + Conversions.ToString((50)) + " ký tự!");
+				ErrorProvider1.SetError(txtTen, "Tên quá dài, chỉ được nhập 50 ký tự!");
 				txtTen.Focus();
 				functionReturnValue = false;
 				return functionReturnValue;
@@ -159,13 +155,13 @@ namespace GarviLin.Catalogue
 		}
 		private bool CheckSelectedGridView()
 		{
-			var drv = DataGridViewDM.CurrentRow;
-			if ((drv != null))
+			var currentRow = DataGridViewDM.CurrentRow;
+			if (currentRow != null)
 			{
 				// Refreshes ValueID and ValueTen from the current row and echoes the name into the
 				// text box; returns false and warns when no row is current, e.g. an empty grid.
-				ValueID = Convert.ToInt32(Conversions.ToInteger(drv.Cells[FieldID].Value));
-				ValueTen = Conversions.ToString(drv.Cells[FieldTen].Value);
+				ValueID = Conversions.ToInteger(currentRow.Cells[FieldID].Value);
+				ValueTen = Conversions.ToString(currentRow.Cells[FieldTen].Value);
 				SetValueFromUI();
 				return true;
 			}
