@@ -50,18 +50,6 @@ Public Class frmDMLoaiDichVu
         mdlCommon.SetUpDataGridView(DataGridViewDM)
         DataGridViewDM.AllowUserToOrderColumns = False
         DataGridViewDM.AllowUserToAddRows = False
-        Dim ua As DataGridViewTextBoxColumn
-        Dim ub As DataGridViewTextBoxColumn
-        Dim uc As DataGridViewTextBoxColumn
-        Dim ud As DataGridViewTextBoxColumn
-        Dim ue As DataGridViewTextBoxColumn
-        Dim uf As DataGridViewTextBoxColumn
-        Dim ug As DataGridViewTextBoxColumn
-        Dim uh As DataGridViewTextBoxColumn
-        Dim ui As DataGridViewTextBoxColumn
-        Dim uj As DataGridViewTextBoxColumn
-        Dim uk As DataGridViewTextBoxColumn
-        Dim ul As DataGridViewTextBoxColumn
     End Sub
 
     Private Sub SetValueFromUI()
@@ -105,13 +93,13 @@ Public Class frmDMLoaiDichVu
 
         'Check so luong ky tu
         If txtMa.Text.Length > 50 Then
-            ErrorProvider1.SetError(txtMa, "Không được nhập quá " & CStr(50) + " ký tự!")
+            ErrorProvider1.SetError(txtMa, "Không được nhập quá 50 ký tự!")
             txtMa.Focus()
             ValidForm = False
         End If
 
         If txtTen.Text.Length > 500 Then
-            ErrorProvider1.SetError(txtTen, "Không được nhập quá " & CStr(500) + " ký tự!")
+            ErrorProvider1.SetError(txtTen, "Không được nhập quá 500 ký tự!")
             txtTen.Focus()
             ValidForm = False
         End If
