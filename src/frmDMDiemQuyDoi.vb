@@ -493,13 +493,13 @@ Public Class frmDMDiemQuyDoi
 
     Private Sub cmbID_he_loc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_he_loc.SelectedIndexChanged
         If loaded = True Then
-            Dim muns As DataView = DataGridViewDM.DataSource
+            Dim view As DataView = DataGridViewDM.DataSource
             If cmbID_he_loc.SelectedValue IsNot Nothing Then
                 ' Only rows of the chosen system are shown. With no selection, the filter becomes
                 ' ID_he=0 instead of being cleared.
-                muns.RowFilter = "ID_he=" & cmbID_he_loc.SelectedValue.ToString
+                view.RowFilter = "ID_he=" & cmbID_he_loc.SelectedValue.ToString
             Else
-                muns.RowFilter = "ID_he=0"
+                view.RowFilter = "ID_he=0"
             End If
         End If
     End Sub

@@ -348,8 +348,8 @@ Public Class frmDMHinhThucThi
             End If
 
             'Export to Excel file
-            Dim ex As New ExportToExcel
-            ex.ExportFromDataGridViewToExcel(DataGridViewDM, Nothing, 1, 1, "Times New Roman", 12, "", False)
+            Dim exporter As New ExportToExcel
+            exporter.ExportFromDataGridViewToExcel(DataGridViewDM, Nothing, 1, 1, "Times New Roman", 12, "", False)
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

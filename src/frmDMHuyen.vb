@@ -100,51 +100,51 @@ Public Class frmDMHuyen
         ' on the last failing field in the order code, name, English name, province. Code is
         ' limited to 5 characters and names to 30, and the English name may be empty.
         Dim strMessage As String = ""
-        Dim system_Renamed As Boolean
+        Dim valid As Boolean
 
-        system_Renamed = True
+        valid = True
         ErrorProvider1.Dispose()
 
         ' Kiểm tra dữ liệu trống
         If txtMa.Text = "" Then
             ErrorProvider1.SetError(txtMa, "Bạn phải nhập dữ liệu!")
             txtMa.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
         If txtTen.Text = "" Then
             ErrorProvider1.SetError(txtTen, "Bạn phải nhập dữ liệu!")
             txtTen.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
         ' Kiểm tra dộ rộng dữ liệu
         If txtMa.Text.Length > 5 Then
             ErrorProvider1.SetError(txtMa, "Không được nhập quá " & 5 & " ký tự!")
             txtMa.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
         If txtTen.Text.Length > 30 Then
             ErrorProvider1.SetError(txtTen, "Không được nhập quá " & 30 & " ký tự!")
             txtTen.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
         If txtTenEn.Text.Length > 30 Then
             ErrorProvider1.SetError(txtTenEn, "Không được nhập quá " & 30 & " ký tự!")
             txtTenEn.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
         ' Nếu là dữ liệu cấp 2
         If cmbParentsID.Text = "" Then
             ErrorProvider1.SetError(cmbParentsID, "Bạn phải chọn dữ liệu!")
             cmbParentsID.Focus()
-            system_Renamed = False
+            valid = False
         End If
 
-        Return system_Renamed
+        Return valid
     End Function
 
     ''' <summary>

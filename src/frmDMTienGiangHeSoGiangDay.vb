@@ -208,24 +208,24 @@ Public Class frmDMTienGiangHeSoGiangDay
                 bOK = False
             End If
         End If
-        Dim lK1, lK2 As Boolean
-        lK1 = False
-        lK2 = False
+        Dim tuOK, denOK As Boolean
+        tuOK = False
+        denOK = False
         If txtTu.Text.Length > 0 AndAlso IsNumeric(txtTu.Text) = False Then
             ErrorProvider1.SetError(txtTu, "Phải nhập số!")
             txtTu.Focus()
             bOK = False
         Else
-            lK1 = True
+            tuOK = True
         End If
         If txtDen.Text.Length > 0 AndAlso IsNumeric(txtDen.Text) = False Then
             ErrorProvider1.SetError(txtDen, "Phải nhập số!")
             txtDen.Focus()
             bOK = False
         Else
-            lK2 = True
+            denOK = True
         End If
-        If lK1 And lK2 Then
+        If tuOK And denOK Then
             ' Compared as numbers, so "9" to "10" passes, while 10 to 10 or 20 to 10 is rejected.
             If CDbl(txtTu.Text) >= CDbl(txtDen.Text) Then
                 ErrorProvider1.SetError(txtTu, "Giá trị 1 phải nhỏ hơn giá trị 2!")
