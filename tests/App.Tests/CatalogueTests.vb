@@ -352,15 +352,10 @@ Public Class CatalogueTests
              End Sub)
         Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
     End Sub
+
     ''' <summary>Lets the program's database take new connections or refuse them; the pooled ones are closed.</summary>
     Private Shared Sub AcceptConnections(ByVal accept As Boolean)
-        Dim builder As New Npgsql.NpgsqlConnectionStringBuilder(Configuration.ConfigurationManager.ConnectionStrings("Catalogue").ConnectionString)
-        Dim database As String = builder.Database
-        builder.Database = "postgres"
-        Using cn As New Npgsql.NpgsqlConnection(builder.ConnectionString), cmd As New Npgsql.NpgsqlCommand("ALTER DATABASE " & database & " ALLOW_CONNECTIONS " & accept, cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        OnServer("ALTER DATABASE {0} ALLOW_CONNECTIONS " & accept)
         Npgsql.NpgsqlConnection.ClearAllPools()
     End Sub
 

@@ -14,11 +14,6 @@ Public Class ToolsTests
                      INSERT INTO svDanhSach (ID_sv, ID_lop, Mat_khau) VALUES (1, 1, 'a'), (2, 1, 'b'), (3, 2, 'c')")
     End Sub
 
-    Private Shared Sub Tick(ByVal frm As Form, ByVal box As String)
-        CType(Item(frm, box), CheckBox).Checked = True
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub Tool_fills_its_combos_narrowing_programmes_by_major_and_subjects_and_classes_by_programme()
         OnUI(Sub()
@@ -48,7 +43,7 @@ Public Class ToolsTests
                  frm = FilterTool("AND right(Ten_lop, 1) = 'A'")
                  Assert.Equal({"SV1", "SV2"}, Column(frm.DataGridView1, "Ma_sv").OrderBy(Function(t) t))
                  Assert.Equal("2", frm.lblTong1.Text)
-                 Tick(frm, "OptionAll1")
+                 Fill(frm, "OptionAll1", True)
                  Assert.True(CType(frm.DataGridView1.DataSource, DataView).Cast(Of DataRowView)().All(Function(r) CBool(r("chon"))))
                  frm.btnGan.PerformClick()
              End Sub)
@@ -62,9 +57,9 @@ Public Class ToolsTests
         OnUI(Sub()
                  Dim frm = FilterTool("")
                  Assert.Equal({"1", "3"}, Column(frm.DataGridView2, "ID_sv1").OrderBy(Function(t) t))
-                 Tick(frm, "Option3")
+                 Fill(frm, "Option3", True)
                  Assert.Equal({"1"}, Column(frm.DataGridView2, "ID_sv1"))
-                 Tick(frm, "OptionAll2")
+                 Fill(frm, "OptionAll2", True)
                  frm.btnXoa.PerformClick()
              End Sub)
         Assert.Equal({"2,1,1", "3,1,2"}, Rows("SELECT ID_sv, ID_dt, ID_mon FROM svMonKhongHoc ORDER BY ID_sv"))
@@ -86,7 +81,7 @@ Public Class ToolsTests
                  frm.btnLoc.PerformClick()
                  Assert.Equal({"SV1", "SV2"}, Column(frm.DataGridView1, "Ma_sv").OrderBy(Function(t) t))
                  Assert.Equal("2", frm.lblTong1.Text)
-                 Tick(frm, "OptionAll1")
+                 Fill(frm, "OptionAll1", True)
                  frm.btnGan.PerformClick()
              End Sub)
         Assert.Contains("Cập nhật thành công", Messages)

@@ -26,15 +26,7 @@ Public MustInherit Class UITest
 
     Protected Sub New()
         If Not created Then
-            Dim builder As New NpgsqlConnectionStringBuilder(Configuration.ConfigurationManager.ConnectionStrings("Catalogue").ConnectionString)
-            Dim database As String = builder.Database
-            builder.Database = "postgres"
-            Using cn As New NpgsqlConnection(builder.ConnectionString)
-                cn.Open()
-                Using cmd As New NpgsqlCommand("DROP DATABASE IF EXISTS " & database & " WITH (FORCE); CREATE DATABASE " & database, cn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Using
+            OnServer("DROP DATABASE IF EXISTS {0} WITH (FORCE); CREATE DATABASE {0}")
             created = True
         End If
         UDB.Execute("DROP SCHEMA public CASCADE; CREATE SCHEMA public")
@@ -46,6 +38,17 @@ Public MustInherit Class UITest
                  AddHandler watcher.Tick, AddressOf AnswerMessages
                  watcher.Start()
              End Sub)
+    End Sub
+
+    ''' <summary>Runs a statement on the server's "postgres" database; {0} in it is the program's database.</summary>
+    Protected Shared Sub OnServer(ByVal sql As String)
+        Dim builder As New NpgsqlConnectionStringBuilder(Configuration.ConfigurationManager.ConnectionStrings("Catalogue").ConnectionString)
+        Dim database As String = builder.Database
+        builder.Database = "postgres"
+        Using cn As New NpgsqlConnection(builder.ConnectionString), cmd As New NpgsqlCommand(String.Format(sql, database), cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     ''' <summary>Runs the test's body on the forms' thread.</summary>
