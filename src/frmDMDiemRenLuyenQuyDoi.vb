@@ -127,7 +127,7 @@ Public Class frmDMDiemRenLuyenQuyDoi
             End If
         End If
 
-        If blnCheck1 And blnCheck2 Then
+        If blnCheck1 AndAlso blnCheck2 AndAlso txtTen.Text.Length > 0 AndAlso txtOther.Text.Length > 0 Then
             ' The lower bound must be strictly below the upper bound. For example, 80 and 80 is
             ' rejected, while 65 and 79 is accepted.
             If CDbl(txtTen.Text) >= CDbl(txtOther.Text) Then
@@ -227,6 +227,7 @@ Public Class frmDMDiemRenLuyenQuyDoi
         ' The angle of 90 draws the gradient from top to bottom across the whole form.
         br = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Width, Height)
+        br.Dispose()
     End Sub
 
 
@@ -271,6 +272,7 @@ Public Class frmDMDiemRenLuyenQuyDoi
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
