@@ -174,8 +174,8 @@ Public Class frmDMHinhThucThi
     ' Sự kiện xảy ra khi Form load
     '*************************************************************
     Private Sub frmDM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Exceptions are swallowed; loaded then stays False and grid selection no longer fills the
-        ' boxes.
+        ' Exceptions are shown to the user; loaded then stays False and grid selection no longer
+        ' fills the boxes.
         Try
             mdlCommon.SetQuyenTruyCap(cmdSave, cmdAdd, cmdEdit, cmdDelete)
             'Hiển thị tiêu đề
@@ -203,6 +203,7 @@ Public Class frmDMHinhThucThi
         ' Tạo đối tượng Graphic
         Dim gb As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gb, 0, 0, Me.Width, Me.Height)
+        gb.Dispose()
     End Sub
 
     '*************************************************************
@@ -264,6 +265,7 @@ Public Class frmDMHinhThucThi
                 End If
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -271,7 +273,7 @@ Public Class frmDMHinhThucThi
     ' Sự kiện xảy ra khi kích vào nút ghi
     '*************************************************************
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' Any exception is swallowed, and the form then stays in edit mode with its flag still
+        ' Any exception is shown to the user, and the form then stays in edit mode with its flag still
         ' set.
         Try
             If Not ValidForm() Then Exit Sub
