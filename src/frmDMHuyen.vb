@@ -324,6 +324,7 @@ Public Class frmDMHuyen
         Dim lgBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         'Vẽ bằng cách sử dụng Brush ở trên
         e.Graphics.FillRectangle(lgBrush, 0, 0, Me.Width, Me.Height)
+        lgBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -391,6 +392,7 @@ Public Class frmDMHuyen
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
