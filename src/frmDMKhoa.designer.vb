@@ -46,7 +46,8 @@ Partial Class frmDMKhoa
         Me.cmdClose = New System.Windows.Forms.ToolStripButton
         Me.cmdSave = New System.Windows.Forms.ToolStripButton
         Me.cmdCancel = New System.Windows.Forms.ToolStripButton
-        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider
+        Me.components = New System.ComponentModel.Container
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.txtTong_so = New System.Windows.Forms.Label
         Me.lblTong_so = New System.Windows.Forms.Label
         CType(Me.DataGridViewDM, System.ComponentModel.ISupportInitialize).BeginInit()
