@@ -134,7 +134,7 @@ Partial Class frmDMLoaiChungChi
         Me.LabelTen.Name = "LabelTen"
         Me.LabelTen.Size = New System.Drawing.Size(132, 20)
         Me.LabelTen.TabIndex = 89
-        Me.LabelTen.Text = "Mã chức vụ :"
+        Me.LabelTen.Text = "Tên chức vụ :"
         Me.LabelTen.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LabelMa
