@@ -183,8 +183,9 @@ Public Class frmDMLoaiQuyetDinh
 
     Private Sub frmDM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' An angle of 90 degrees blends from gBgColor1 at the top to gBgColor2 at the bottom.
-        Dim br As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
