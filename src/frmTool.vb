@@ -61,6 +61,7 @@ Public Class frmTool
             lblTong1.Text = dt.Rows.Count
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
 
@@ -69,6 +70,7 @@ Public Class frmTool
     Private Sub btnGan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGan.Click
         Try
             Dim dtv As DataView = DataGridView1.DataSource
+            Dim loi As String = ""
 
             For i As Integer = 0 To dtv.Count - 1
 
@@ -77,11 +79,15 @@ Public Class frmTool
 
                         cls.CatalogueInsert("svMonKhongHoc", "ID_sv", dtv(i).Item("id_sv"), "ID_dt", cmbID_dt.SelectedValue, "id_mon", cmbID_mon.SelectedValue)
                     Catch ex As Exception
-
+                        loi &= ex.Message & vbCrLf
                     End Try
                 End If
             Next
-            Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            If loi = "" Then
+                Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            Else
+                Thongbao(loi, MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
         Catch ex As Exception
 
         End Try
@@ -90,17 +96,22 @@ Public Class frmTool
     Private Sub btnXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXoa.Click
         Try
             Dim dtv As DataView = DataGridView2.DataSource
+            Dim loi As String = ""
            
             For i As Integer = 0 To dtv.Count - 1
                 If CBool(dtv(i).Item("chon")) Then
                     Try
                         cls.CatalogueDelete_Options("svMonKhongHoc", "ID_sv", dtv(i).Item("id_sv"), "ID_dt", cmbID_dt.SelectedValue, "id_mon", cmbID_mon.SelectedValue, "", "", "", "", "", "", "", "")
                     Catch ex As Exception
-
+                        loi &= ex.Message & vbCrLf
                     End Try
                 End If
             Next
-            Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            If loi = "" Then
+                Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            Else
+                Thongbao(loi, MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
 
         Catch ex As Exception
 
@@ -109,7 +120,7 @@ Public Class frmTool
 
     Private Sub OptionAll1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionAll1.CheckedChanged, OptionAll2.CheckedChanged
         Dim dtv1 As DataView = DataGridView1.DataSource
-        If dtv1 IsNot Nothing AndAlso dtv1.Count > 0 Then
+        If sender Is OptionAll1 AndAlso dtv1 IsNot Nothing AndAlso dtv1.Count > 0 Then
             For i As Int32 = 0 To dtv1.Count - 1
                 dtv1.AllowEdit = True
                 dtv1(i).Item("chon") = OptionAll1.Checked
@@ -117,7 +128,7 @@ Public Class frmTool
             DataGridView1.DataSource = dtv1
         End If
         Dim dtv2 As DataView = DataGridView2.DataSource
-        If dtv2 IsNot Nothing AndAlso dtv2.Count > 0 Then
+        If sender Is OptionAll2 AndAlso dtv2 IsNot Nothing AndAlso dtv2.Count > 0 Then
             dtv2.AllowEdit = True
             For i As Int32 = 0 To dtv2.Count - 1
 
