@@ -47,6 +47,7 @@ Public Class frmTool1
             DataGridView1.DataSource = dt.DefaultView
             lblTong1.Text = dt.Rows.Count
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -54,6 +55,7 @@ Public Class frmTool1
     Private Sub btnGan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGan.Click
         Try
             Dim i As Integer
+            Dim loi As String = ""
             Dim dv As DataView
             ' Tạo dataview chứa giá trị của datagridview nguồn
             dv = CType(DataGridView1.DataSource, DataView)
@@ -65,11 +67,15 @@ Public Class frmTool1
                               "id_sv", dv(i)("id_sv"), "", "", "", "", "", "", "", "", "", "", "", "", "", "", "id_lop", cmbID_lop1.SelectedValue, _
                               "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
                     Catch ex As Exception
-
+                        loi &= ex.Message & vbCrLf
                     End Try
                 End If
             Next
-            mdlMsg.Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", MiddleCenter)
+            If loi = "" Then
+                mdlMsg.Thongbao("Cập nhật thành công", MsgBoxStyle.OkOnly, "Thông báo", MiddleCenter)
+            Else
+                mdlMsg.Thongbao(loi, MsgBoxStyle.OkOnly, "Thông báo", MiddleCenter)
+            End If
         Catch ex As Exception
 
         End Try
@@ -80,7 +86,7 @@ Public Class frmTool1
 
         ' Tạo dataview chứa giá trị của datagridview nguồn
         dv = CType(DataGridView1.DataSource, DataView)
-        If dv IsNot Nothing AndAlso dv.Count > 0 Then
+        If sender Is OptionAll1 AndAlso dv IsNot Nothing AndAlso dv.Count > 0 Then
             ' Cho phép thay đổi giá trị của datagridview nguồn
             For i = 0 To dv.Count - 1
                 dv.AllowEdit = True
@@ -90,7 +96,7 @@ Public Class frmTool1
         End If
 
         dv = CType(DataGridView2.DataSource, DataView)
-        If dv IsNot Nothing AndAlso dv.Count > 0 Then
+        If sender Is OptionAll2 AndAlso dv IsNot Nothing AndAlso dv.Count > 0 Then
             ' Cho phép thay đổi giá trị của datagridview nguồn
             dv.AllowEdit = True
             For i = 0 To dv.Count - 1
