@@ -108,6 +108,8 @@ Public Class frmTool2
                       " GROUP BY ID_SV) dstc ON dstc.id_sv=hs.id_sv"
             Else
                 sql = "SELECT Ky_dang_ky, N'Đợt '+convert(nvarchar,Dot)+N' (Học kỳ '+ convert(nvarchar,Hoc_ky)+N' năm học ' +Nam_hoc+')' FROM tkbHocKyDangKy"
+                DataGridView1.DataSource = Nothing
+                Exit Sub
             End If
 
             dt = objBLL.DanhMuc_Load(sql)
@@ -127,6 +129,7 @@ Public Class frmTool2
 
         Dim dv As DataView
         dv = DataGridView1.DataSource
+        If dv Is Nothing Then Exit Sub
         ProgressBar1.Minimum = 0
         ProgressBar1.Maximum = dv.Count
         For i As Integer = 0 To dv.Count - 1
