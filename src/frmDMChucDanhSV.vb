@@ -142,6 +142,7 @@ Public Class frmDMChucDanhSV
         ' bottom.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -171,6 +172,7 @@ Public Class frmDMChucDanhSV
                 If cls.CatalogueDelete(TableName, FieldID, ValueID) Then ReloadDataGridView()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click

@@ -235,6 +235,7 @@ Public Class frmDMChungChiChuyenNganh
         Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush( _
                         New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -271,6 +272,7 @@ Public Class frmDMChungChiChuyenNganh
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

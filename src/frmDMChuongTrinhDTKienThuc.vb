@@ -191,6 +191,7 @@ Public Class frmDMChuongTrinhDTKienThuc
         ' The 90-degree angle makes the gradient run top to bottom over the whole form.
         Dim b As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        b.Dispose()
     End Sub
 
     '-------------------------------------------
@@ -244,6 +245,7 @@ Public Class frmDMChuongTrinhDTKienThuc
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

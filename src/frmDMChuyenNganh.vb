@@ -217,6 +217,7 @@ Public Class frmDMChuyenNganh
     Private Sub frmDM_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim gradientBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gradientBrush, 0, 0, Me.Width, Me.Height)
+        gradientBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -258,6 +259,7 @@ Public Class frmDMChuyenNganh
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

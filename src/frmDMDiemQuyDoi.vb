@@ -361,6 +361,7 @@ Public Class frmDMDiemQuyDoi
         ' across the whole form.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -415,6 +416,7 @@ Public Class frmDMDiemQuyDoi
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -227,6 +227,7 @@ Public Class frmDMHeDaoTao
         ' An angle of 90 gives a top-to-bottom gradient over the whole form.
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 #End Region
 #Region " Các thủ tục điều khiển Toolbar "
@@ -275,6 +276,7 @@ Public Class frmDMHeDaoTao
 
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

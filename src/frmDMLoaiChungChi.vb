@@ -320,6 +320,7 @@ Public Class frmDMLoaiChungChi
         ' the whole form.
         br = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -368,6 +369,7 @@ Public Class frmDMLoaiChungChi
             ' The grid is reloaded only when the delete succeeds.
             If cls.CatalogueDelete(TableName, FieldID, ValueID) Then ReloadDataGridView()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -231,6 +231,7 @@ Public Class frmDMLoaiDichVu
         ' gBgColor2.
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -294,6 +295,7 @@ Public Class frmDMLoaiDichVu
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -276,6 +276,7 @@ Public Class frmDMLoaiGiayTo
     Private Sub frmDM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim GradientBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(GradientBrush, 0, 0, Me.Width, Me.Height)
+        GradientBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -332,6 +333,7 @@ Public Class frmDMLoaiGiayTo
             ' Runs whether or not a row was deleted.
             cmbID_he_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdSave_Click(ByVal sender As System.Object, _

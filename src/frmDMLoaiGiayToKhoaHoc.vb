@@ -258,6 +258,7 @@ Public Class frmDMLoaiGiayToKhoaHoc
         ' The angle of 90 draws the gradient from top to bottom across the whole form.
         Dim LinearBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(LinearBrush, 0, 0, Me.Width, Me.Height)
+        LinearBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click

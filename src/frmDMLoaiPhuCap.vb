@@ -293,6 +293,7 @@ Public Class frmDMLoaiPhuCap
         Dim LinearBrush As System.Drawing.Brush = _
         New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(LinearBrush, 0, 0, Me.Width, Me.Height)
+        LinearBrush.Dispose()
     End Sub
 #End Region
 
@@ -332,6 +333,7 @@ Public Class frmDMLoaiPhuCap
                 If cls.CatalogueDelete_CheckRelationship(TableName, FieldID, ValueID, "hrPhuCap", "") Then ReloadDataGridView()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -158,6 +158,7 @@ Public Class frmDMNoiThucTap
         ' bottom.
         oBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -191,6 +192,7 @@ Public Class frmDMNoiThucTap
             If Not CheckSelectedGridView() Then Exit Sub
             If (cls.CatalogueDelete(TableName, FieldID, ValueID)) Then Call ReloadDataGridView()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click

@@ -225,6 +225,7 @@ Public Class frmDMThanhPhanMon
         ' whole form size.
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(myBrush, 0, 0, Width, Height)
+        myBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try

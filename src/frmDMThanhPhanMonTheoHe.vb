@@ -226,6 +226,7 @@ Public Class frmDMThanhPhanMonTheoHe
         ' Angle 90 makes the gradient run top to bottom, from gBgColor1 to gBgColor2.
         Dim B As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(B, 0, 0, Me.Width, Me.Height)
+        B.Dispose()
     End Sub
     ''' <summary>
     ''' KeyPreview is set in the designer, so the form sees Delete before the focused control does.

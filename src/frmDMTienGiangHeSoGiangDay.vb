@@ -348,6 +348,7 @@ Public Class frmDMTienGiangHeSoGiangDay
         Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), _
         gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -395,13 +396,14 @@ Public Class frmDMTienGiangHeSoGiangDay
                 ReloadDataGridView()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             ' Validation must come first. GetValueFromUI converts with CInt and CDbl, which throw
-            ' on empty or non-numeric text, and any exception here is swallowed, leaving Save and
+            ' on empty or non-numeric text, and any exception here is shown in a message, leaving Save and
             ' Cancel showing.
             If ValidForm() = False Then Exit Sub
             If add = True Then

@@ -313,6 +313,7 @@ Public Class frmDMTienGiangHeSoTiet
         Dim _objBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush( _
             New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(_objBrush, 0, 0, Me.Width, Me.Height)
+        _objBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click

@@ -201,6 +201,7 @@ Public Class frmDMXa
 
         Dim aBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(aBrush, 0, 0, Me.Width, Me.Height)
+        aBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -237,6 +238,7 @@ Public Class frmDMXa
             If Not CheckSelectedGridView() Then Exit Sub
             If cls.CatalogueDelete(TableName, FieldID, ValueID) Then ReloadDataGridView()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -213,6 +213,7 @@ Public Class frmDMXepHangTotNghiepThangDiem10
         ' whole form.
         Dim bgBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -261,6 +262,7 @@ Public Class frmDMXepHangTotNghiepThangDiem10
 
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

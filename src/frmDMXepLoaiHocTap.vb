@@ -289,6 +289,7 @@ Public Class frmDMXepLoaiHocTap
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub

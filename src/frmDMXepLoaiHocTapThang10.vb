@@ -273,6 +273,7 @@ Public Class frmDMXepLoaiHocTapThang10
               (New Rectangle(0, 0, Me.Width, Me.Height),
                gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -323,6 +324,7 @@ Public Class frmDMXepLoaiHocTapThang10
             ' argument.
             cmbID_he_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

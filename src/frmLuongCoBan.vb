@@ -243,6 +243,7 @@ Public Class frmLuongCoBan
     Private Sub frmDM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim diagGradientBrush As Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(diagGradientBrush, 0, 0, Me.Width, Me.Height)
+        diagGradientBrush.Dispose()
     End Sub
     '#End Region
 
@@ -292,6 +293,7 @@ Public Class frmLuongCoBan
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub

@@ -207,6 +207,7 @@ namespace GarviLin.Catalogue
 			// colours.
 			aBrush = new LinearGradientBrush(MyRectangle, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90);
 			e.Graphics.FillRectangle(aBrush, 0, 0, this.Width, this.Height);
+			aBrush.Dispose();
 		}
 
 		private void cmdAdd_Click(System.Object sender, System.EventArgs e)

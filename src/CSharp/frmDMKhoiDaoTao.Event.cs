@@ -299,6 +299,7 @@ namespace GarviLin.Catalogue
             // whole form.
             brush = new System.Drawing.Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90f);
             e.Graphics.FillRectangle(brush, 0, 0, this.Width, this.Height);
+            brush.Dispose();
         }
         //Events controls
         private void cmdAdd_Click(object sender, System.EventArgs e)
@@ -346,6 +347,7 @@ namespace GarviLin.Catalogue
             }
             catch (Exception ex)
             {
+                mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
             }
         }
 

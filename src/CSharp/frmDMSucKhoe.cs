@@ -202,6 +202,7 @@ namespace GarviLin.Catalogue
 			// An angle of 90 degrees runs the gradient from top to bottom across the whole form.
 			gbr = new System.Drawing.Drawing2D.LinearGradientBrush(rectToFill, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0f);
 			e.Graphics.FillRectangle(gbr, 0, 0, Width, Height);
+			gbr.Dispose();
 		}
 
 		private void cmdAdd_Click(object sender, EventArgs e)
@@ -250,8 +251,9 @@ namespace GarviLin.Catalogue
 					if (cls.CatalogueDelete(TableName, FieldID, ValueID))
 						ReloadDataGridView();
 			}
-			catch (Exception)
+			catch (Exception ex)
 			{
+				mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter);
 			}
 		}
 
