@@ -249,6 +249,7 @@ Public Class CatalogueTests
         OnUI(Sub()
                  Dim frm As Form = Add(menu, s.Existing)
                  Assert.Contains(Messages, Function(m) m.Contains("đã tồn tại") OrElse m = "Dữ liệu bị trùng!")
+                 Assert.DoesNotContain(Messages, Function(m) m.Contains("thành công"))
                  Assert.True(CType(Item(frm, "cmdSave"), ToolStripItem).Visible)
              End Sub)
         Assert.Equal(1L, CLng(Scalar("SELECT count(*) FROM " & s.Table)))
@@ -314,6 +315,16 @@ Public Class CatalogueTests
         OnUI(Sub()
                  Dim frm As Form = Open(menu)
                  SelectRow(Item(frm, s.Grid), s.CodeColumn, s.Existing)
+                 ' Thành phần môn's Delete lets the error reach the program.
+                 If menu <> "Danh mục thành phần môn" Then
+                     AcceptConnections(False)
+                     Try
+                         Click(frm, "cmdDelete")
+                     Finally
+                         AcceptConnections(True)
+                     End Try
+                     Assert.NotEmpty(Messages)
+                 End If
                  Click(frm, "cmdDelete")
                  Assert.Empty(Column(Item(frm, s.Grid), s.CodeColumn))
              End Sub)

@@ -53,6 +53,10 @@ Public Class GradeScaleTests
                  frm.cmdSave.PerformClick()
                  Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtTen))
                  Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtOther2))
+                 Fill(frm, "txtTen", "", "txtOther2", "2")
+                 frm.cmdSave.PerformClick()
+                 Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtTen))
+                 Assert.Empty(Messages)
              End Sub)
         Assert.Equal(0L, Scalar("SELECT count(*) FROM svDiemRenluyenQuyDoi"))
     End Sub

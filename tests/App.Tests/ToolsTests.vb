@@ -59,7 +59,10 @@ Public Class ToolsTests
                  Assert.Equal({"1", "3"}, Column(frm.DataGridView2, "ID_sv1").OrderBy(Function(t) t))
                  Fill(frm, "Option3", True)
                  Assert.Equal({"1"}, Column(frm.DataGridView2, "ID_sv1"))
+                 Fill(frm, "OptionAll1", True)
+                 frm.btnLoc.PerformClick()
                  Fill(frm, "OptionAll2", True)
+                 Assert.False(CType(frm.DataGridView1.DataSource, DataView).Cast(Of DataRowView)().Any(Function(r) CBool(r("chon"))))
                  frm.btnXoa.PerformClick()
              End Sub)
         Assert.Equal({"2,1,1", "3,1,2"}, Rows("SELECT ID_sv, ID_dt, ID_mon FROM svMonKhongHoc ORDER BY ID_sv"))
@@ -113,6 +116,7 @@ Public Class ToolsTests
         Registrations()
         OnUI(Sub()
                  Dim frm = Open(Of frmTool2)("Kiểm tra trùng lịch lớp tín chỉ")
+                 frm.btnGan.PerformClick()
                  frm.cmbKy_dang_ky.SelectedValue = 1
                  frm.btnLoc.PerformClick()
                  Assert.Equal({"SV1 2", "SV2 2"}, CType(frm.DataGridView1.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) r("ma_sv") & " " & r("so_lop_dk").ToString()).OrderBy(Function(t) t))
