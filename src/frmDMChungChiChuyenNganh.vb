@@ -188,19 +188,19 @@ Public Class frmDMChungChiChuyenNganh
         Next
         FillCombo(cmbChuyen_nganh, tb2)
 
-        Dim tb66 As DataTable = cls.CatalogueLoad(TableParentName2, "", "", "")
-        Dim tb22 As New DataTable
+        Dim tbLoaiChungChi As DataTable = cls.CatalogueLoad(TableParentName2, "", "", "")
+        Dim tbComboLoaiChungChi As New DataTable
         Dim row2 As DataRow
         Dim i2 As Integer
-        tb22.Columns.Add(FieldID2, GetType(Integer))
-        tb22.Columns.Add(FieldTen2, GetType(String))
-        For i2 = 0 To tb66.Rows.Count - 1
-            row2 = tb22.NewRow
-            row2(FieldID2) = tb66.Rows(i2)(FieldID2)
-            row2(FieldTen2) = tb66.Rows(i2)(FieldTen2)
-            tb22.Rows.Add(row2)
+        tbComboLoaiChungChi.Columns.Add(FieldID2, GetType(Integer))
+        tbComboLoaiChungChi.Columns.Add(FieldTen2, GetType(String))
+        For i2 = 0 To tbLoaiChungChi.Rows.Count - 1
+            row2 = tbComboLoaiChungChi.NewRow
+            row2(FieldID2) = tbLoaiChungChi.Rows(i2)(FieldID2)
+            row2(FieldTen2) = tbLoaiChungChi.Rows(i2)(FieldTen2)
+            tbComboLoaiChungChi.Rows.Add(row2)
         Next
-        FillCombo(cmbID_chung_chi, tb22)
+        FillCombo(cmbID_chung_chi, tbComboLoaiChungChi)
 
     End Sub
     Private Sub ShowCaption()

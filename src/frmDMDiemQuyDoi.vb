@@ -433,12 +433,12 @@ Public Class frmDMDiemQuyDoi
                     ' This second update writes the semester, year and system columns onto the row
                     ' just inserted. That row is found as the highest ID in the table.
                     If cmbHoc_ky_den.Visible Then
-                        Dim Maxide As Integer
-                        Maxide = cls.CataloguegetMaxID(TableName, FieldID)
+                        Dim maxID As Integer
+                        maxID = cls.CataloguegetMaxID(TableName, FieldID)
                         ' Semesters are stored as SelectedIndex + 1, which equals the item value
                         ' because the list runs 1 to 3 in order. School years are stored as the
                         ' display text, for example "2020-2021".
-                        cls.CatalogueUpdate(TableName, FieldID, Maxide, "Tu_hoc_ky", cmbHoc_ky_tu.SelectedIndex + 1, "Tu_nam_hoc", cmbNam_hoc_tu.Text, "Den_hoc_ky", cmbHoc_ky_den.SelectedIndex + 1, "Den_nam_hoc", cmbNam_hoc_den.Text, "ID_he", cmbID_he.SelectedValue)
+                        cls.CatalogueUpdate(TableName, FieldID, maxID, "Tu_hoc_ky", cmbHoc_ky_tu.SelectedIndex + 1, "Tu_nam_hoc", cmbNam_hoc_tu.Text, "Den_hoc_ky", cmbHoc_ky_den.SelectedIndex + 1, "Den_nam_hoc", cmbNam_hoc_den.Text, "ID_he", cmbID_he.SelectedValue)
                     End If
                     add = False
                 End If

@@ -186,19 +186,19 @@ Public Class frmDMHeDaoTao
     ''' </summary>
     Private Function Check_delete(ByVal ID_he As Integer) As Boolean
 
-        Dim Sqlsoft As String = ""
+        Dim sql As String = ""
         Dim status As Boolean = False
 
-        Sqlsoft = "Select * from svLop where ID_he = " + ID_he.ToString
+        sql = "Select * from svLop where ID_he = " + ID_he.ToString
 
         ' This local shadows the form's cls field.
         Dim cls As New clsDanh_muc
         Dim tb As New DataTable
-        tb = cls.CatalogueLoad_STR(Sqlsoft)
+        tb = cls.CatalogueLoad_STR(sql)
         If (tb.Rows.Count > 0) Then status = True
 
-        Sqlsoft = "Select * from svChuongTrinhDaoTao where ID_he = " + ID_he.ToString
-        tb = cls.CatalogueLoad_STR(Sqlsoft)
+        sql = "Select * from svChuongTrinhDaoTao where ID_he = " + ID_he.ToString
+        tb = cls.CatalogueLoad_STR(sql)
         If (tb.Rows.Count > 0) Then status = True
 
         Return status

@@ -278,8 +278,8 @@ Public Class frmDMKhoa
                 Thongbao("Không có dữ liệu !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
-            Dim xxls As New GarviLin.UniLibrary.ExportToExcel
-            xxls.ExportFromDataGridViewToExcel(DataGridViewDM, Nothing, 1, 1, "Times New Roman", 12, "", False)
+            Dim exporter As New GarviLin.UniLibrary.ExportToExcel
+            exporter.ExportFromDataGridViewToExcel(DataGridViewDM, Nothing, 1, 1, "Times New Roman", 12, "", False)
         Catch ex As Exception
             Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

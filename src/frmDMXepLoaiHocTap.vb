@@ -361,14 +361,14 @@ Public Class frmDMXepLoaiHocTap
     End Sub
     Private Sub cmbID_he_loc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_he_loc.SelectedIndexChanged
         If loaded Then
-            Dim De As DataView
-            De = Me.DataGridViewDM.DataSource
+            Dim view As DataView
+            view = Me.DataGridViewDM.DataSource
             If Me.cmbID_he_loc.SelectedValue Is Nothing = False Then
                 ' This filter shows only grades whose ID_he equals the filter combo's value. With
                 ' no selection the filter becomes ID_he=0, so only rows with ID_he 0 are shown.
-                De.RowFilter = "ID_he=" & Me.cmbID_he_loc.SelectedValue.ToString
+                view.RowFilter = "ID_he=" & Me.cmbID_he_loc.SelectedValue.ToString
             Else
-                De.RowFilter = "ID_he=" & 0
+                view.RowFilter = "ID_he=" & 0
             End If
         End If
     End Sub
