@@ -207,6 +207,7 @@ Public Class frmDMChuongTrinhDTKienThuc
             DataGridViewDM.Enabled = False
 
             txtTen.Text = ""
+            txtTen_en.Text = ""
             chkMonChuyenNganh.Checked = False
             add = True
         Catch ex As Exception

@@ -156,8 +156,9 @@ Public Class frmDMLoaiChungChi
         ValueTen = txtTen.Text
         ' ValidForm has already required a selection, so SelectedValue is set at this point.
         ID_nhom_chung_chi = cmbID_nhom_chung_chi.SelectedValue
-        ' Assigning the text converts it to Integer, so the box must hold a whole number.
-        Cap_do_chung_chi = txtCap_do_chung_chi.Text.Trim
+        ' An empty level is stored as 0. Other text is converted to Integer; ValidForm has checked
+        ' that it is a number.
+        Cap_do_chung_chi = IIf(txtCap_do_chung_chi.Text.Trim = "", 0, txtCap_do_chung_chi.Text.Trim)
     End Sub
 
     '================
@@ -201,6 +202,11 @@ Public Class frmDMLoaiChungChi
         If txtTen.Text.Length > 50 Then
             ErrorProvider1.SetError(txtTen, "Không được nhập quá " & 50 & " ký tự!")
             txtTen.Focus()
+            result = False
+        End If
+        If txtCap_do_chung_chi.Text.Trim <> "" AndAlso Not IsNumeric(txtCap_do_chung_chi.Text.Trim) Then
+            ErrorProvider1.SetError(txtCap_do_chung_chi, "Phải nhập số!")
+            txtCap_do_chung_chi.Focus()
             result = False
         End If
 

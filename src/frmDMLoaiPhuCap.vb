@@ -148,7 +148,7 @@ Public Class frmDMLoaiPhuCap
         txtLuongCoBan.Text = ValueMa
         txtTuNgay.Text = ValueTen
         'Nếu giá trị lấy lên là ""= 0 thì sẽ lỗi, vì 0=""--->True!!!
-        If ValueHeSo > 0 Then txtDenNgay.Text = ValueHeSo
+        If ValueHeSo > 0 Then txtDenNgay.Text = ValueHeSo Else txtDenNgay.Text = ""
         chkChuc_vu.Checked = ValueChucVu
         chkUu_dai.Checked = ValueUuDai
         chkTrach_nhiem.Checked = ValueTrachNhiem
@@ -158,9 +158,8 @@ Public Class frmDMLoaiPhuCap
         ValueMa = txtLuongCoBan.Text
         ValueTen = txtTuNgay.Text
         ' CDbl throws on non-numeric text, so ValidForm must run before this. An empty, zero or
-        ' negative coefficient leaves ValueHeSo at its previous value, which is the last selected
-        ' row's value or 0.
-        If txtDenNgay.Text.Trim <> "" AndAlso CDbl(txtDenNgay.Text.Trim) > 0 Then ValueHeSo = txtDenNgay.Text.Trim
+        ' negative coefficient is saved as 0.
+        If txtDenNgay.Text.Trim <> "" AndAlso CDbl(txtDenNgay.Text.Trim) > 0 Then ValueHeSo = txtDenNgay.Text.Trim Else ValueHeSo = 0
         ValueChucVu = chkChuc_vu.Checked
         ValueUuDai = chkUu_dai.Checked
         ValueTrachNhiem = chkTrach_nhiem.Checked

@@ -275,9 +275,9 @@ Public Class frmDMThanhPhanMonTheoHe
         Try
             Dim sqlstr As String = ""
             Dim dv As DataView = Me.grdThanhPhanMon.DataSource
-            ' The ID is converted to Boolean here, so an ID of 0 skips both the check and the
-            ' delete, while any other value goes on.
-            If dv.Item(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan") Then
+            ' The ID is converted to Boolean here, so an ID of 0, like an empty grid, skips both
+            ' the check and the delete, while any other value goes on.
+            If grdThanhPhanMon.CurrentRow IsNot Nothing AndAlso dv.Item(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan") Then
                 sqlstr = "Select * from svDiemThanhPhan where ID_diem in (Select ID_diem from svDiem where ID_sv in (Select ID_sv from svDanhSach where ID_lop in (Select ID_lop from svLop where ID_he = " + dv.Item(grdThanhPhanMon.CurrentRow.Index).Item("ID_he").ToString + "))) and  ID_thanh_phan=" + dv.Item(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan").ToString
                 Dim t As DataTable = UDB.SelectTable(sqlstr)
                 If t.Rows.Count > 0 Then

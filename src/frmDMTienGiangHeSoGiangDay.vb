@@ -188,6 +188,11 @@ Public Class frmDMTienGiangHeSoGiangDay
             txtDen.Focus()
             bOK = False
         End If
+        If txtHeSo.Text = "" Then
+            ErrorProvider1.SetError(txtHeSo, "Bạn phải nhập dữ liệu!")
+            txtHeSo.Focus()
+            bOK = False
+        End If
         ' MaxLength limits only what is typed. Text set in code can be longer, so the length is
         ' checked again here.
         If txtTu.Text.Length > 3 Then

@@ -157,6 +157,11 @@ Public Class frmDMTienGiangHeSoTiet
             txtDen.Focus()
             ValidForm = False
         End If
+        If txtHeSo.Text = "" Then
+            ErrorProvider1.SetError(txtHeSo, "Bạn phải nhập dữ liệu!")
+            txtHeSo.Focus()
+            ValidForm = False
+        End If
 
         If txtTu.Text.Length > 3 Then
             ErrorProvider1.SetError(txtTu, "Không được nhập quá " & 3 & " ký tự!")

@@ -229,9 +229,11 @@ Public Class frmDMXepHangTotNghiep
             ValueKyHieu = CurrRow.Cells(FieldKyHieu).Value.ToString
             ValueMa = CurrRow.Cells(FieldMa).Value
             ' The English name may be DBNull in the table, so it is converted only when a value is
-            ' present.
+            ' present; otherwise it is empty.
             If (Not IsDBNull(CurrRow.Cells(FieldMaEn).Value)) Then
                 ValueMaEn = CType(CurrRow.Cells(FieldMaEn).Value, String)
+            Else
+                ValueMaEn = ""
             End If
             ValueTuDiem = CType(CurrRow.Cells(FieldTuDiem).Value, String)
             ValueDenDiem = CType(CurrRow.Cells(FieldDenDiem).Value, String)
@@ -248,7 +250,7 @@ Public Class frmDMXepHangTotNghiep
     End Function
 
     Private Function CheckExist(ByVal Ma As String) As Boolean
-        If cls.CheckExist_Ma(TableName, FieldMa, Ma) Then
+        If cls.CheckExist_Ma_TheoHe(TableName, FieldMa, Ma, "ID_he", cmbID_he.SelectedValue) Then
             Thongbao("""" & Ma & """ đã tồn tại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return True
         Else

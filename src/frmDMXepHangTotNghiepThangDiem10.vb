@@ -154,7 +154,7 @@ Public Class frmDMXepHangTotNghiepThangDiem10
             ValueHe = CType(currentRow.Cells("ID_he").Value, Integer)
             ValueMa = CType(currentRow.Cells(FieldMa).Value, String)
             ValueTen = CType(currentRow.Cells(FieldTen).Value, String)
-            If Not IsDBNull(currentRow.Cells(FieldTenEn).Value) Then ValueTenEn = CType(currentRow.Cells(FieldTenEn).Value, String)
+            If Not IsDBNull(currentRow.Cells(FieldTenEn).Value) Then ValueTenEn = CType(currentRow.Cells(FieldTenEn).Value, String) Else ValueTenEn = ""
             ValueTuDiem_10 = CType(currentRow.Cells(FieldTuDiem_10).Value, String)
             ValueDenDiem_10 = CType(currentRow.Cells(FieldDenDiem_10).Value, String)
             SetValueFromUI()
@@ -166,11 +166,11 @@ Public Class frmDMXepHangTotNghiepThangDiem10
     End Function
 
     ''' <summary>
-    ''' The check looks at the code alone. ID_he is not passed, so the same code under another
-    ''' training system counts as a duplicate.
+    ''' The check looks at the code within the training system chosen in cmbID_he, so the same
+    ''' code may stand once under each system.
     ''' </summary>
     Private Function CheckExist(ByVal Ma As String) As Boolean
-        If cls.CheckExist_Ma(TableName, FieldMa, Ma) Then
+        If cls.CheckExist_Ma_TheoHe(TableName, FieldMa, Ma, "ID_he", cmbID_he.SelectedValue) Then
             Thongbao("""" & Ma & """ đã tồn tại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return True
         Else

@@ -202,7 +202,7 @@ Public Class frmDMXepLoaiHocTap
     End Function
 
     Private Function CheckExist(ByVal Ma As String) As Boolean
-        If cls.CheckExist_Ma(TableName, FieldMa, Ma) Then
+        If cls.CheckExist_Ma_TheoHe(TableName, FieldMa, Ma, "ID_he", cmbID_he.SelectedValue) Then
             Thongbao("""" & Ma & """ đã tồn tại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return True
         Else

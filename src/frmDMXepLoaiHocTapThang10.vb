@@ -223,9 +223,11 @@ Public Class frmDMXepLoaiHocTapThang10
             ValueID = CInt(Rowindex.Cells(FieldID).Value)
             ValueMa = CStr(Rowindex.Cells(FieldMa).Value)
             ValueTen = CStr(Rowindex.Cells(FieldTen).Value)
-            ' When the English name is DBNull, ValueMaEn keeps whatever it held before.
+            ' When the English name is DBNull, ValueMaEn is empty.
             If Not IsDBNull(Rowindex.Cells(FieldMaEn).Value) Then
                 ValueMaEn = CStr(Rowindex.Cells(FieldMaEn).Value)
+            Else
+                ValueMaEn = ""
             End If
             ValueTuDiem = CStr(Rowindex.Cells(FieldTuDiem).Value)
             ValueDenDiem = CStr(Rowindex.Cells(FieldDenDiem).Value)

@@ -71,6 +71,20 @@ Public Class GradeComponentTests
     End Sub
 
     <Fact>
+    Public Sub TheoHe_delete_removes_the_selected_pair_and_nothing_from_an_empty_list()
+        UDB.Execute("INSERT INTO svThanhPhanMonTheoHe (ID_thanh_phan, ID_he) VALUES (1, 1), (2, 1)")
+        OnUI(Sub()
+                 Dim frm = OpenTheoHe()
+                 frm.cmbID_he1.SelectedValue = 2
+                 frm.cmddelete.PerformClick()
+                 frm.cmbID_he1.SelectedValue = 1
+                 SelectWhere(frm.grdThanhPhanMon, Function(r) CInt(r("ID_thanh_phan")) = 2)
+                 frm.cmddelete.PerformClick()
+             End Sub)
+        Assert.Equal({"1,1"}, Rows("SELECT ID_thanh_phan, ID_he FROM svThanhPhanMonTheoHe"))
+    End Sub
+
+    <Fact>
     Public Sub TheoHe_edit_changes_the_selected_pair()
         UDB.Execute("INSERT INTO svThanhPhanMonTheoHe (ID_thanh_phan, ID_he, Ty_le) VALUES (1, 1, 10), (1, 2, 20)")
         OnUI(Sub()
@@ -160,6 +174,10 @@ Public Class GradeComponentTests
                  SelectRow(Item(frm, "DataGridViewDM"), "Nam_hoc", "2025-2026")
                  Click(frm, "cmdEdit")
                  Assert.Equal({True, False, False, False}, {"txtHeSo", "txtTu", "txtDen", "cmbNam_hoc"}.Select(Function(n) CType(Item(frm, n), Control).Enabled))
+                 Fill(frm, "txtHeSo", "")
+                 Click(frm, "cmdSave")
+                 Assert.NotEqual("", CType(Item(frm, "ErrorProvider1"), ErrorProvider).GetError(Item(frm, "txtHeSo")))
              End Sub)
+        Assert.Empty(Messages)
     End Sub
 End Class

@@ -64,7 +64,7 @@ Public Class GradeScaleTests
     <Theory>
     <InlineData("Danh mục xếp hạng tốt nghiệp", "svXepHangTotNghiep")>
     <InlineData("Danh mục xếp hạng tốt nghiệp thang điểm 10", "svXepHangTotNghiepThangDiem10")>
-    Public Sub XepHang_lists_one_system_and_deletes_a_ranking_while_another_is_in_use(ByVal menu As String, ByVal table As String)
+    Public Sub XepHang_lists_one_system_deletes_a_ranking_while_another_is_in_use_and_takes_a_ranking_once_per_system(ByVal menu As String, ByVal table As String)
         UDB.Execute("INSERT INTO " & table & " (Ma_xep_hang, Xep_hang, Tu_diem, Den_diem, ID_he) VALUES ('XS', 'Xuất sắc', 9, 10, 1), ('GI', 'Giỏi', 8, 9, 1), ('K', 'Khá', 7, 8, 2)")
         UDB.Execute("INSERT INTO svDanhSachTotNghiep (ID_xep_loai) VALUES (1)")
         OnUI(Sub()
@@ -78,20 +78,30 @@ Public Class GradeScaleTests
                  Click(frm, "cmdDelete")
                  SelectRow(grid, "Ma_xep_hang", "XS")
                  Click(frm, "cmdDelete")
+                 Click(frm, "cmdAdd")
+                 Fill(frm, CatalogueTests.Screens(menu).NewRow)
+                 Fill(frm, "cmbID_he", 2, CatalogueTests.Screens(menu).CodeBox, If(table = "svXepHangTotNghiep", "Xuất sắc", "XS"))
+                 Click(frm, "cmdSave")
              End Sub)
         Assert.Contains("Danh mục đã sử dụng, bạn không thể xóa !", Messages)
-        Assert.Equal({"XS", "K"}, Rows("SELECT Ma_xep_hang FROM " & table & " ORDER BY ID_xep_hang"))
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("tồn tại"))
+        Assert.Equal({"XS 1", "K 2", If(table = "svXepHangTotNghiep", "G 2", "XS 2")}, Rows("SELECT Ma_xep_hang || ' ' || ID_he FROM " & table & " ORDER BY ID_xep_hang"))
     End Sub
 
     <Fact>
-    Public Sub XepLoaiHocTap_lists_one_system_at_a_time()
+    Public Sub XepLoaiHocTap_lists_one_system_at_a_time_and_takes_a_name_once_per_system()
         UDB.Execute("INSERT INTO svXepLoaiHocTap (Xep_loai, Tu_diem, Den_diem, ID_he) VALUES ('Giỏi', 3.2, 3.6, 1), ('Khá', 2.5, 3.2, 2)")
         OnUI(Sub()
                  Dim frm = Open(Of frmDMXepLoaiHocTap)("Danh mục xếp loại học tập")
                  Assert.Equal({"Giỏi"}, Column(frm.DataGridViewDM, "Xep_loai"))
                  frm.cmbID_he_loc.SelectedValue = 2
                  Assert.Equal({"Khá"}, Column(frm.DataGridViewDM, "Xep_loai"))
+                 frm.cmdAdd.PerformClick()
+                 Fill(frm, "cmbID_he", 2, "txtTen_xep_loai", "Giỏi", "txtTuDiem", "3.2", "txtDenDiem", "3.6")
+                 frm.cmdSave.PerformClick()
              End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal(1L, Scalar("SELECT count(*) FROM svXepLoaiHocTap WHERE ID_he = 2 AND Xep_loai = 'Giỏi'"))
     End Sub
 
     <Fact>

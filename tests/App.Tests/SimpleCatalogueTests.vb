@@ -50,6 +50,25 @@ Public Class SimpleCatalogueTests
     End Sub
 
     <Fact>
+    Public Sub LoaiPhuCap_saves_a_coefficient_of_0_as_shown_and_an_empty_one_as_0()
+        UDB.Execute("INSERT INTO hrLoaiPhuCap (Ma_phu_cap, Ten_phu_cap, He_so_phu_cap) VALUES ('A', 'Chức vụ', 0.5), ('B', 'Ưu đãi', 0)")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMLoaiPhuCap)("Danh mục loại phụ cấp")
+                 For Each code As String In {"B", "A", "B"}
+                     SelectRow(frm.DataGridViewDM, "Ma_phu_cap", code)
+                 Next
+                 Assert.Equal("", frm.txtDenNgay.Text)
+                 frm.cmdEdit.PerformClick()
+                 frm.cmdSave.PerformClick()
+                 SelectRow(frm.DataGridViewDM, "Ma_phu_cap", "A")
+                 frm.cmdAdd.PerformClick()
+                 Fill(frm, "txtLuongCoBan", "C", "txtTuNgay", "Trách nhiệm", "txtDenNgay", "")
+                 frm.cmdSave.PerformClick()
+             End Sub)
+        Assert.Equal({"A 0.5", "B 0", "C 0"}, Rows("SELECT Ma_phu_cap || ' ' || He_so_phu_cap FROM hrLoaiPhuCap ORDER BY 1"))
+    End Sub
+
+    <Fact>
     Public Sub LuongCoBan_takes_only_a_number_for_the_amount()
         OnUI(Sub()
                  Dim frm = Open(Of frmLuongCoBan)("Danh mục lương cơ bản")

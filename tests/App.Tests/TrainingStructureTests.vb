@@ -112,6 +112,37 @@ Public Class TrainingStructureTests
     End Sub
 
     <Fact>
+    Public Sub LoaiChungChi_marks_a_level_that_is_no_number_and_stores_an_empty_one_as_0()
+        UDB.Execute("INSERT INTO htThamSoHeThong VALUES ('Don_vi_su_dung', '3', 'DHTDTTBN'); INSERT INTO svNhomChungChi (Nhom_chung_chi) VALUES ('Ngoại ngữ')")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMLoaiChungChi)("Danh mục loại chứng chỉ")
+                 frm.cmdAdd.PerformClick()
+                 Fill(frm, "cmbID_nhom_chung_chi", 1, "txtMa", "B1", "txtTen", "Tiếng Anh B1", "txtCap_do_chung_chi", "ba")
+                 frm.cmdSave.PerformClick()
+                 Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtCap_do_chung_chi))
+                 Assert.Equal(0L, Scalar("SELECT count(*) FROM svLoaiChungChi"))
+                 Fill(frm, "txtCap_do_chung_chi", "")
+                 frm.cmdSave.PerformClick()
+             End Sub)
+        Assert.Empty(Messages)
+        Assert.Equal(0, Scalar("SELECT Cap_do_chung_chi FROM svLoaiChungChi"))
+    End Sub
+
+    <Fact>
+    Public Sub KhoiKienThuc_add_starts_without_the_selected_rows_English_name()
+        UDB.Execute("INSERT INTO svChuongTrinhDaoTaoKienThuc (Ten_kien_thuc, Ten_kien_thuc_en) VALUES ('Đại cương', 'General'), ('Cơ sở ngành', '')")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMChuongTrinhDTKienThuc)("Danh mục khối kiến thức")
+                 SelectRow(frm.DataGridViewDM, "Ten_kien_thuc", "Cơ sở ngành")
+                 SelectRow(frm.DataGridViewDM, "Ten_kien_thuc", "Đại cương")
+                 frm.cmdAdd.PerformClick()
+                 Fill(frm, "txtTen", "Chuyên ngành")
+                 frm.cmdSave.PerformClick()
+             End Sub)
+        Assert.Equal("", Scalar("SELECT Ten_kien_thuc_en FROM svChuongTrinhDaoTaoKienThuc WHERE Ten_kien_thuc = 'Chuyên ngành'"))
+    End Sub
+
+    <Fact>
     Public Sub LoaiChungChi_button_opens_the_majors_of_the_certificate_types()
         Dim opened As Boolean = False
         OnUI(Sub()
