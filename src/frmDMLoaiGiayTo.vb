@@ -78,7 +78,9 @@ Public Class frmDMLoaiGiayTo
         ValueBatBuoc = Me.chkBat_buoc.Checked
         ValueMacDinh = Me.chkChon.Checked
         ValueGhiChu = Me.txtGhi_chu.Text
-        ValueSTT = Me.txtSTT.Text
+        ' An empty order is stored as 0, as CheckSelectedGridView reads it; ValidForm has checked
+        ' that other text is a number.
+        ValueSTT = IIf(Me.txtSTT.Text = "", 0, Me.txtSTT.Text)
         ' txtNhom has passed IsNumeric, but the conversion to Integer rounds, so "2.7" is stored
         ' as 3.
         ValueNhom = Me.txtNhom.Text
@@ -124,6 +126,11 @@ Public Class frmDMLoaiGiayTo
         If Not IsNumeric(Me.txtNhom.Text) Then
             Me.ErrorProvider1.SetError(Me.txtNhom, "Bạn phải nhập số")
             Me.txtNhom.Focus()
+            flag = False
+        End If
+        If Me.txtSTT.Text <> "" AndAlso Not IsNumeric(Me.txtSTT.Text) Then
+            Me.ErrorProvider1.SetError(Me.txtSTT, "Bạn phải nhập số")
+            Me.txtSTT.Focus()
             flag = False
         End If
         ' GetValueFromUI reads the system from this combo, so saving requires a selection.

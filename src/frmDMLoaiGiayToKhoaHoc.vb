@@ -284,9 +284,9 @@ Public Class frmDMLoaiGiayToKhoaHoc
         Try
             Dim strSQL As String = ""
             Dim objDataView As DataView = CType(grdDMGiayto.DataSource, DataView)
-            ' A zero ID is treated as no selection and nothing is deleted, but the grid is still
-            ' reloaded.
-            If objDataView(grdDMGiayto.CurrentRow.Index)("Id_giay_to") Then
+            ' A zero ID, like an empty list, is treated as no selection and nothing is deleted, but
+            ' the grid is still reloaded.
+            If grdDMGiayto.CurrentRow IsNot Nothing AndAlso objDataView(grdDMGiayto.CurrentRow.Index)("Id_giay_to") Then
                 ' A document type that already has rows in svHosonop is kept. Otherwise the
                 ' requirement is deleted by its full three-part key.
                 strSQL = "Select * from svHosonop where id_giay_to=" & CInt(objDataView(grdDMGiayto.CurrentRow.Index)("Id_giay_to"))

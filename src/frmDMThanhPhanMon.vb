@@ -56,12 +56,11 @@ Public Class frmDMThanhPhanMon
         mKy_hieu = txtKy_hieu.Text
         mTen_thanh_phan = txtTen_TP.Text
         ' CInt rounds input that IsNumeric accepted, to even on a half: "2.5" saves as 2 and "3.5"
-        ' as 4. CInt also throws on an empty box, since ValidForm lets empty numeric boxes
-        ' through.
-        mSTT = CInt(txtSo_TT.Text)
-        mTy_le = CInt(txtTy_le.Text)
-        mTy_le_nhom = CInt(txtTy_le_nhom.Text)
-        mNhom_thanh_phan = CInt(txtNhom_thanh_phan.Text)
+        ' as 4. An empty box, which ValidForm lets through, is stored as 0.
+        mSTT = CInt(IIf(txtSo_TT.Text = "", 0, txtSo_TT.Text))
+        mTy_le = CInt(IIf(txtTy_le.Text = "", 0, txtTy_le.Text))
+        mTy_le_nhom = CInt(IIf(txtTy_le_nhom.Text = "", 0, txtTy_le_nhom.Text))
+        mNhom_thanh_phan = CInt(IIf(txtNhom_thanh_phan.Text = "", 0, txtNhom_thanh_phan.Text))
         ' Flags are written back only as 1 or 0, so a stored 2 shows as checked and saves as 1.
         If chkChuyen_can.Checked = True Then
             mChuyen_can = 1
@@ -266,9 +265,9 @@ Public Class frmDMThanhPhanMon
         Try
             Dim strSQL As String = ""
             Dim dv As DataView = CType(grdThanhPhanMon.DataSource, DataView)
-            ' Only a nonzero ID goes on to the marks check and delete. A DBNull ID makes CBool
-            ' throw.
-            If CBool(dv(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan")) Then
+            ' Only a nonzero ID of a current row goes on to the marks check and delete. A DBNull ID
+            ' makes CBool throw.
+            If grdThanhPhanMon.CurrentRow IsNot Nothing AndAlso CBool(dv(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan")) Then
                 ' Any row in svDiemThanhPhan for this ID means the component has marks, and it is
                 ' not deleted.
                 strSQL = "Select * from svDiemThanhPhan where ID_thanh_phan=" + CStr(CInt(dv(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan")))
@@ -352,6 +351,9 @@ Public Class frmDMThanhPhanMon
         If dv(grdThanhPhanMon.CurrentRow.Index).Item("Ty_le_nhom").ToString <> "" Then
             txtTy_le_nhom.Text = CStr(dv(grdThanhPhanMon.CurrentRow.Index).Item("Ty_le_nhom"))
         End If
+        If dv(grdThanhPhanMon.CurrentRow.Index).Item("Nhom_thanh_phan").ToString <> "" Then
+            txtNhom_thanh_phan.Text = CStr(dv(grdThanhPhanMon.CurrentRow.Index).Item("Nhom_thanh_phan"))
+        End If
         If Not IsDBNull(dv(grdThanhPhanMon.CurrentRow.Index).Item("Chuyen_can")) Then
             chkChuyen_can.Checked = CBool(dv(grdThanhPhanMon.CurrentRow.Index).Item("Chuyen_can"))
         End If
@@ -365,9 +367,10 @@ Public Class frmDMThanhPhanMon
             mID_thanh_phan = CInt(dv(grdThanhPhanMon.CurrentRow.Index).Item("ID_thanh_phan"))
         End If
 
-        ' A null Thuc_hanh leaves mThuc_hanh at the previous row's value.
+        ' A null Thuc_hanh leaves mThuc_hanh and the box at the previous row's value.
         If dv(grdThanhPhanMon.CurrentRow.Index).Item("Thuc_hanh").ToString <> "" Then
             mThuc_hanh = IIf(dv(grdThanhPhanMon.CurrentRow.Index).Item("Thuc_hanh").ToString() = "", False, dv(grdThanhPhanMon.CurrentRow.Index).Item("Thuc_hanh"))
+            chkThuc_hanh.Checked = mThuc_hanh
         End If
     End Sub
 #End Region

@@ -363,10 +363,10 @@ Public Class frmDMXepHangTotNghiep
                 ReloadDataGridView()
                 add = False
             ElseIf edit Then
-                ' The duplicate check runs only when the name changed, so saving a record under
-                ' its own name does not match itself. It must come before GetValueFromUI, because
-                ' ValueMa still holds the old name used in this comparison.
-                If Not ValueMa = txtTen_xep_loai.Text Then
+                ' The duplicate check runs only when the name or the system changed, so saving a
+                ' record under its own name does not match itself. It must come before
+                ' GetValueFromUI, because ValueMa and ValueHe still hold the old values used here.
+                If Not ValueMa = txtTen_xep_loai.Text Or ValueHe <> cmbID_he.SelectedValue Then
                     If CheckExist(txtTen_xep_loai.Text) Then Exit Sub
                     GetValueFromUI()
                     cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldKyHieu, ValueKyHieu, FieldMa, ValueMa, FieldMaEn, ValueMaEn, FieldTuDiem, ValueTuDiem, FieldTuDiem_10, ValueTuDiem_10, FieldDenDiem, ValueDenDiem, FieldDenDiem_10, ValueDenDiem_10, "ID_he", cmbID_he.SelectedValue)

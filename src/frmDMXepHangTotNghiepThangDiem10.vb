@@ -278,9 +278,10 @@ Public Class frmDMXepHangTotNghiepThangDiem10
                     add = False
                 End If
             ElseIf edit Then
-                ' The uniqueness check runs only when the code changed. GetValueFromUI must come
-                ' after this comparison, because it overwrites ValueMa.
-                If ValueMa <> txtMa.Text Then
+                ' The uniqueness check runs only when the code or the system changed.
+                ' GetValueFromUI must come after this comparison, because it overwrites ValueMa and
+                ' ValueHe.
+                If ValueMa <> txtMa.Text Or ValueHe <> cmbID_he.SelectedValue Then
                     If Not CheckExist(txtMa.Text) Then
                         GetValueFromUI()
                         cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, FieldTen, ValueTen, FieldTenEn, ValueTenEn, FieldTuDiem_10, ValueTuDiem_10, FieldDenDiem_10, ValueDenDiem_10, "ID_he", cmbID_he.SelectedValue)

@@ -313,10 +313,10 @@ Public Class frmDMXepLoaiHocTap
             End If
             If edit Then
                 ' ValueMa still holds the name read from the selected row, because GetValueFromUI
-                ' has not run yet. The duplicate check therefore runs only when the name has
-                ' changed. Keeping the name would otherwise match the record itself.
-                ' GetValueFromUI must stay after this comparison.
-                If ValueMa <> txtTen_xep_loai.Text Then
+                ' has not run yet, and ValueHe its system. The duplicate check therefore runs only
+                ' when the name or the system has changed. Keeping both would otherwise match the
+                ' record itself. GetValueFromUI must stay after this comparison.
+                If ValueMa <> txtTen_xep_loai.Text Or ValueHe <> Me.cmbID_he.SelectedValue Then
                     If Not CheckExist(txtTen_xep_loai.Text) Then
                         GetValueFromUI()
                         cls.CatalogueUpdate(TableName, FieldID, ValueID, FieldMa, ValueMa, FieldMaEn, ValueMaEn, FieldTuDiem, ValueTuDiem, FieldDenDiem, ValueDenDiem, "ID_he", Me.cmbID_he.SelectedValue)

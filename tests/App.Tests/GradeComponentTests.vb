@@ -8,7 +8,7 @@ Public Class GradeComponentTests
     End Sub
 
     <Fact>
-    Public Sub ThanhPhanMon_takes_only_numbers_in_the_number_boxes()
+    Public Sub ThanhPhanMon_takes_only_numbers_in_the_number_boxes_and_stores_an_empty_one_as_0()
         OnUI(Sub()
                  Dim frm = Open(Of frmDMThanhPhanMon)("Danh mục thành phần môn")
                  frm.cmdAdd.PerformClick()
@@ -16,8 +16,27 @@ Public Class GradeComponentTests
                  frm.cmdSave.PerformClick()
                  Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtSo_TT))
                  Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtTy_le))
+                 Assert.Equal(2L, Scalar("SELECT count(*) FROM svThanhPhanMon"))
+                 Fill(frm, "txtSo_TT", "", "txtTy_le", "")
+                 frm.cmdSave.PerformClick()
              End Sub)
-        Assert.Equal(2L, Scalar("SELECT count(*) FROM svThanhPhanMon"))
+        Assert.Equal({"0,0"}, Rows("SELECT STT, Ty_le FROM svThanhPhanMon WHERE Ky_hieu = 'CK'"))
+    End Sub
+
+    <Fact>
+    Public Sub ThanhPhanMon_shows_the_selected_rows_group_and_practical_flag_and_Delete_on_an_empty_list_does_nothing()
+        UDB.Execute("UPDATE svThanhPhanMon SET Nhom_thanh_phan = 2, Thuc_hanh = true WHERE Ky_hieu = 'GK'")
+        OnUI(Sub()
+                 Dim frm = Open(Of frmDMThanhPhanMon)("Danh mục thành phần môn")
+                 For Each code As String In {"GK", "CC"}
+                     SelectWhere(frm.grdThanhPhanMon, Function(r) CStr(r("Ky_hieu")) = code)
+                     Assert.Equal(If(code = "GK", "2 True", "1 False"), frm.txtNhom_thanh_phan.Text & " " & frm.chkThuc_hanh.Checked)
+                 Next
+                 For i As Integer = 1 To 3
+                     frm.cmddelete.PerformClick()
+                 Next
+             End Sub)
+        Assert.Equal(0L, Scalar("SELECT count(*) FROM svThanhPhanMon"))
     End Sub
 
     Private Function OpenTheoHe() As frmDMThanhPhanMonTheoHe
@@ -98,7 +117,7 @@ Public Class GradeComponentTests
     End Sub
 
     <Fact>
-    Public Sub LoaiGiayTo_lists_the_chosen_systems_types_and_takes_only_a_number_group()
+    Public Sub LoaiGiayTo_lists_the_chosen_systems_types_takes_only_a_number_group_and_order_and_stores_an_empty_order_as_0()
         UDB.Execute("INSERT INTO svLoaiGiayTo (Ma_giay_To, Ten_giay_to, ID_he) VALUES ('KS', 'Giấy khai sinh', 1), ('HB', 'Học bạ', 2)")
         OnUI(Sub()
                  Dim frm = Open(Of frmDMLoaiGiayTo)("Danh mục loại giấy tờ")
@@ -106,13 +125,15 @@ Public Class GradeComponentTests
                  frm.cmbID_he.SelectedValue = 2
                  Assert.Equal({"HB"}, Column(frm.DataGridViewDM, "Ma_giay_To"))
                  frm.cmdAdd.PerformClick()
-                 Fill(frm, "txtMa", "CC", "txtTen", "Căn cước", "txtNhom", "một")
+                 Fill(frm, "txtMa", "CC", "txtTen", "Căn cước", "txtNhom", "một", "txtSTT", "hai")
                  frm.cmdSave.PerformClick()
                  Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtNhom))
-                 Fill(frm, "txtNhom", "1", "cmbID_phong_ban", 0)
+                 Assert.NotEqual("", frm.ErrorProvider1.GetError(frm.txtSTT))
+                 Fill(frm, "txtNhom", "1", "cmbID_phong_ban", 0, "txtSTT", "")
                  frm.cmdSave.PerformClick()
              End Sub)
-        Assert.Equal({"CC,2,0"}, Rows("SELECT Ma_giay_To, ID_he, ID_phong FROM svLoaiGiayTo WHERE Ma_giay_To = 'CC'"))
+        Assert.Empty(Messages)
+        Assert.Equal({"CC,2,0,0"}, Rows("SELECT Ma_giay_To, ID_he, ID_phong, STT FROM svLoaiGiayTo WHERE Ma_giay_To = 'CC'"))
     End Sub
 
     Private Function OpenKhoaHoc() As frmDMLoaiGiayToKhoaHoc
@@ -141,7 +162,7 @@ Public Class GradeComponentTests
     End Sub
 
     <Fact>
-    Public Sub KhoaHoc_lists_by_system_and_cohort_edits_a_triple_and_refuses_deleting_a_type_handed_in()
+    Public Sub KhoaHoc_lists_by_system_and_cohort_edits_a_triple_refuses_deleting_a_type_handed_in_and_deletes_nothing_from_an_empty_list()
         UDB.Execute("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('TC', 'Tại chức')")
         Dim frm As frmDMLoaiGiayToKhoaHoc = Nothing
         OnUI(Sub() frm = OpenKhoaHoc())
@@ -158,6 +179,9 @@ Public Class GradeComponentTests
                  frm.cmdEdit.PerformClick()
                  Fill(frm, "cmbKhoa_hoc", 61)
                  frm.cmdSave.PerformClick()
+                 frm.cmbID_he.SelectedValue = 3
+                 Assert.Empty(Column(frm.grdDMGiayto, "Ten_giay_to"))
+                 frm.cmdDelete.PerformClick()
              End Sub)
         Assert.Contains("Loại giấy tờ này đã có gán sinh viên bạn không thể xóa!", Messages)
         Assert.Equal({"1,1,61", "2,1,61", "3,2,61"}, Rows("SELECT * FROM svHoSoYeuCau ORDER BY 1"))

@@ -64,7 +64,7 @@ Public Class GradeScaleTests
     <Theory>
     <InlineData("Danh mục xếp hạng tốt nghiệp", "svXepHangTotNghiep")>
     <InlineData("Danh mục xếp hạng tốt nghiệp thang điểm 10", "svXepHangTotNghiepThangDiem10")>
-    Public Sub XepHang_lists_one_system_deletes_a_ranking_while_another_is_in_use_and_takes_a_ranking_once_per_system(ByVal menu As String, ByVal table As String)
+    Public Sub XepHang_lists_one_system_deletes_a_ranking_while_another_is_in_use_and_takes_a_ranking_once_per_system_also_when_moved(ByVal menu As String, ByVal table As String)
         UDB.Execute("INSERT INTO " & table & " (Ma_xep_hang, Xep_hang, Tu_diem, Den_diem, ID_he) VALUES ('XS', 'Xuất sắc', 9, 10, 1), ('GI', 'Giỏi', 8, 9, 1), ('K', 'Khá', 7, 8, 2)")
         UDB.Execute("INSERT INTO svDanhSachTotNghiep (ID_xep_loai) VALUES (1)")
         OnUI(Sub()
@@ -82,14 +82,20 @@ Public Class GradeScaleTests
                  Fill(frm, CatalogueTests.Screens(menu).NewRow)
                  Fill(frm, "cmbID_he", 2, CatalogueTests.Screens(menu).CodeBox, If(table = "svXepHangTotNghiep", "Xuất sắc", "XS"))
                  Click(frm, "cmdSave")
+                 Assert.DoesNotContain(Messages, Function(m) m.Contains("tồn tại"))
+                 CType(Item(frm, "cmbID_he_loc"), ComboBox).SelectedValue = 2
+                 SelectRow(grid, "Ma_xep_hang", If(table = "svXepHangTotNghiep", "G", "XS"))
+                 Click(frm, "cmdEdit")
+                 Fill(frm, "cmbID_he", 1)
+                 Click(frm, "cmdSave")
              End Sub)
         Assert.Contains("Danh mục đã sử dụng, bạn không thể xóa !", Messages)
-        Assert.DoesNotContain(Messages, Function(m) m.Contains("tồn tại"))
+        Assert.Single(Messages, Function(m) m.Contains("tồn tại"))
         Assert.Equal({"XS 1", "K 2", If(table = "svXepHangTotNghiep", "G 2", "XS 2")}, Rows("SELECT Ma_xep_hang || ' ' || ID_he FROM " & table & " ORDER BY ID_xep_hang"))
     End Sub
 
     <Fact>
-    Public Sub XepLoaiHocTap_lists_one_system_at_a_time_and_takes_a_name_once_per_system()
+    Public Sub XepLoaiHocTap_lists_one_system_at_a_time_and_takes_a_name_once_per_system_also_when_moved()
         UDB.Execute("INSERT INTO svXepLoaiHocTap (Xep_loai, Tu_diem, Den_diem, ID_he) VALUES ('Giỏi', 3.2, 3.6, 1), ('Khá', 2.5, 3.2, 2)")
         OnUI(Sub()
                  Dim frm = Open(Of frmDMXepLoaiHocTap)("Danh mục xếp loại học tập")
@@ -99,8 +105,14 @@ Public Class GradeScaleTests
                  frm.cmdAdd.PerformClick()
                  Fill(frm, "cmbID_he", 2, "txtTen_xep_loai", "Giỏi", "txtTuDiem", "3.2", "txtDenDiem", "3.6")
                  frm.cmdSave.PerformClick()
+                 Assert.Empty(Messages)
+                 frm.cmbID_he_loc.SelectedValue = 2
+                 SelectWhere(frm.DataGridViewDM, Function(r) CStr(r("Xep_loai")) = "Giỏi")
+                 frm.cmdEdit.PerformClick()
+                 Fill(frm, "cmbID_he", 1)
+                 frm.cmdSave.PerformClick()
              End Sub)
-        Assert.Empty(Messages)
+        Assert.Equal({"""Giỏi"" đã tồn tại!"}, Messages)
         Assert.Equal(1L, Scalar("SELECT count(*) FROM svXepLoaiHocTap WHERE ID_he = 2 AND Xep_loai = 'Giỏi'"))
     End Sub
 
